@@ -1,0 +1,8 @@
+#!/usr/bin/env bash
+# Builds every project of the solution and runs all tests under Mono in a virtual X display.
+set -euo pipefail
+cd "$(dirname "$0")"
+export LANG=de_DE.UTF-8
+dotnet build Terminplaner.slnx -nologo -v quiet
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+xvfb-run -a mono "$runner" tests/*Tests/bin/Debug/*Tests.dll -parallel none -noshadow
