@@ -56,6 +56,7 @@ Public Class GoogleSynchon
         Catch ex As Exception
             MsgBox(ex.Message)
             RaiseEvent GoogleVerbunden(False, kommtvonEinstellungen)
+            Exit Sub
         End Try
         ' The start notice is shown again only when the connection was not started from the
         ' settings.
