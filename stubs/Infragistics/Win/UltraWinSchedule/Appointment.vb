@@ -18,6 +18,8 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Property DataKey As Object
         Public Property Tag As Object
         Public Property Recurrence As AppointmentRecurrence
+        Public ReadOnly Property Appearance As New Appearance()
+        Public Property BarColor As Color = Color.Empty
 
         Public Sub New(startDateTime As DateTime, endDateTime As DateTime)
             Me.StartDateTime = startDateTime

@@ -9,6 +9,7 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Property Tag As Object
         Public Property Visible As Boolean = True
         Public Property EmailAddress As String = String.Empty
+        Public ReadOnly Property WorkingHourTimeSlotAppearance As New Appearance()
 
         Public Sub New(key As String, name As String)
             Me.Key = key
