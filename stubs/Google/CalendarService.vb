@@ -67,6 +67,7 @@ Namespace Google.Apis.Calendar.v3
             _methode = methode
             _pfad = pfad
             _koerper = koerper
+            InitParameters()
         End Sub
 
         Public Overrides ReadOnly Property MethodName As String
@@ -112,7 +113,6 @@ Namespace Google.Apis.Calendar.v3
             Inherits CalendarBaseServiceRequest(Of CalendarList)
             Public Sub New(service As IClientService)
                 MyBase.New(service, "GET", "users/me/calendarList", Nothing)
-                InitParameters()
             End Sub
         End Class
     End Class
@@ -131,7 +131,6 @@ Namespace Google.Apis.Calendar.v3
             Inherits CalendarBaseServiceRequest(Of Data.Calendar)
             Public Sub New(service As IClientService, body As Data.Calendar)
                 MyBase.New(service, "POST", "calendars", body)
-                InitParameters()
             End Sub
         End Class
     End Class

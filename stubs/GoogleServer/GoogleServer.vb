@@ -19,11 +19,16 @@ Public Class GoogleServer
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
         Me.datei = datei
         If datei IsNot Nothing AndAlso File.Exists(datei) Then
-            Ablage = JObject.Parse(File.ReadAllText(datei))
+            Ablage = Lesen(File.ReadAllText(datei))
         Else
             Ablage = New JObject(New JProperty("calendars", New JArray()))
         End If
     End Sub
+
+    ' Date strings stay as they were sent.
+    Private Shared Function Lesen(text As String) As JObject
+        Return JsonConvert.DeserializeObject(Of JObject)(text, New JsonSerializerSettings With {.DateParseHandling = DateParseHandling.None})
+    End Function
 
     Public Sub Starten()
         listener.Start()
@@ -53,7 +58,7 @@ Public Class GoogleServer
             Dim strom As Stream = anfrage.InputStream
             If anfrage.Headers("Content-Encoding") = "gzip" Then strom = New GZipStream(strom, CompressionMode.Decompress)
             Using leser As New StreamReader(strom, Encoding.UTF8)
-                koerper = JObject.Parse(leser.ReadToEnd())
+                koerper = Lesen(leser.ReadToEnd())
             End Using
         End If
         Dim pfad = anfrage.Url.AbsolutePath
