@@ -25,3 +25,78 @@ CREATE TABLE Objekte (
     "nächsteWartung" DATETIME,
     Bemerkung TEXT
 );
+
+CREATE TABLE Termine (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    Uhrzeitvon DATETIME,
+    Uhrzeitbis DATETIME,
+    Was TEXT(255),
+    Info TEXT,
+    AlleTage BIT,
+    Datakey DATETIME,
+    Wer TEXT(255),
+    Erinnerung DATETIME,
+    RecID TEXT(255),
+    RecByte BLOB,
+    Alarm BIT,
+    Alarmint INT,
+    AlarmUni INT,
+    NumByte BLOB
+);
+
+CREATE TABLE Terminarten (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    Art TEXT(255),
+    Color INT,
+    Dauer INT
+);
+
+CREATE TABLE Personen (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    Key TEXT(255),
+    Person TEXT(255),
+    "E-Mail" TEXT(255),
+    sichtbar BIT,
+    Allander BLOB
+);
+
+CREATE TABLE Kategorie (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    Kategorie TEXT(255)
+);
+
+CREATE TABLE Gebuchtals (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    gebucht TEXT(255),
+    farbe INT
+);
+
+CREATE TABLE Aufgaben (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    Date DATETIME,
+    Notiz TEXT,
+    Owner TEXT(255),
+    Alles BLOB
+);
+
+CREATE TABLE Adressen (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    Bemerkung TEXT,
+    Anrede TEXT(255),
+    Firma TEXT(255),
+    Vorname TEXT(255),
+    Nachname TEXT(255),
+    Strasse TEXT(255),
+    PLZOrt TEXT(255),
+    Ort TEXT(255),
+    TelefonZentrale TEXT(255),
+    TelefonDurchwahl TEXT(255),
+    Mobil TEXT(255),
+    Kontonummer TEXT(255),
+    Bank TEXT(255),
+    EMail TEXT(255),
+    Anlagedatum DATETIME,
+    WWWAdresse TEXT(255),
+    Rubrik TEXT(255),
+    KDNR TEXT(255)
+);
