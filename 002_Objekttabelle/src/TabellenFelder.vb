@@ -488,6 +488,7 @@ Public Class TabellenFelder
     ''' </summary>
     Private Sub Feldangelegt()
         Me.neueROW = False
+        Me.TerminplanerDataSet.Tables("Objekte").Clear()
         TabellenLaden()
         Me.FeldGrid.DisplayLayout.Bands(0).Columns("aktiv").Hidden = False
         Me.FeldGrid.DisplayLayout.Bands(0).Columns("löschen").Hidden = False

@@ -2,6 +2,15 @@
 Namespace Infragistics.Win
 
     Public Class Appearance
+        Public Property Key As String
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(key As String)
+            Me.Key = key
+        End Sub
+
         Public Property Image As Object
         Public Property ImageBackgroundStyle As ImageBackgroundStyle
         Public Property ImageHAlign As HAlign

@@ -10,7 +10,11 @@ Namespace Infragistics.Win
         Public Sub New()
         End Sub
 
+        ''' <summary>The designer's id of the list, by which a grid column names it.</summary>
+        Friend ReadOnly Kontext As Integer
+
         Public Sub New(contextKey As Integer)
+            Kontext = contextKey
         End Sub
     End Class
 
