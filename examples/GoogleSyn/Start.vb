@@ -13,7 +13,7 @@ Module Start
             Console.WriteLine("Aufruf: GoogleSynBeispiel.exe <datei> verbinden|kalender [Name]|senden <ID>|aendern <ID> <Betreff>|loeschen <ID>|einlesen|symbole")
             Return 1
         End If
-        Console.OutputEncoding = Text.Encoding.UTF8
+        Console.OutputEncoding = New Text.UTF8Encoding(False)
         Dim benutzer = Einlesen(args(0))
         AddHandler GoogleSynchon.MeldStartanzeigen, Sub(ja) Console.WriteLine("MeldStartanzeigen({0})", ja)
         AddHandler GoogleSynchon.GoogleVerbunden, Sub(ja, ausEinstellungen) Console.WriteLine("GoogleVerbunden({0}, {1})", ja, ausEinstellungen)
