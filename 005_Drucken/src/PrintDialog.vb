@@ -825,11 +825,10 @@ Public Class PrintDialog
                         Dim tesText1 As New Infragistics.Win.TextUIElement(appointmentUIElement, gibAdresse(termin).ToString)
                         Dim str() As String = Nothing
                         Dim gtext As String = gibAdresse(termin).ToString
-                        str = gtext.Split(vbNewLine)
+                        str = gtext.Split(vbLf)
 
-                        ' With a String argument, Split uses its first character, so the count
-                        ' equals the number of CRLF-separated lines. Each line gets 18 units of
-                        ' height.
+                        ' Split on the line feed, so CRLF and LF line ends (Environment.NewLine
+                        ' under Mono) count alike. Each line gets 18 units of height.
                         Dim ZeilenHöhe1 As Integer = str.Count * 18
                         tesText1.MultiLine = True
                         positionsfaktor = positionsfaktor + 20
@@ -843,7 +842,7 @@ Public Class PrintDialog
                         tesText11.MultiLine = True
                         Dim str1() As String = Nothing
                         Dim gtext1 As String = termin.Description
-                        str1 = gtext1.Split(vbNewLine)
+                        str1 = gtext1.Split(vbLf)
 
                         Dim ZeilenHöhe As Integer = str1.Count * 17
                         ' Example: the address starts at 80 + 20 = 100; with 3 lines it is 54
