@@ -28,6 +28,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private internTiefe As Integer
         Private positionGemeldet As Boolean
         Private neueZeileLaeuft As Boolean
+        Private aktiveZeile As DataRow
         Private editor As Control
         Private ReadOnly ungebunden As New Dictionary(Of DataRow, Dictionary(Of String, Object))
         Private ReadOnly aussehen As New Dictionary(Of DataRow, Dictionary(Of String, Appearance))
@@ -58,7 +59,6 @@ Namespace Infragistics.Win.UltraWinGrid
             AddHandler Tabelle.CellContentClick, AddressOf KnopfGeklickt
             AddHandler Tabelle.RowEnter, AddressOf ZeileBetreten
             AddHandler Tabelle.EditingControlShowing, AddressOf EditorGezeigt
-            AddHandler Tabelle.CurrentCellDirtyStateChanged, AddressOf ZelleGeaendert
             AddHandler Tabelle.ColumnDisplayIndexChanged, Sub(s, e) PositionGeaendert(PosChanged.Moved)
             AddHandler Tabelle.ColumnWidthChanged, Sub(s, e) PositionGeaendert(PosChanged.Sized)
             AddHandler neuKnopf.Click, Sub(s, e) NeueZeile()
@@ -307,6 +307,13 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Private Sub KnopfGeklickt(sender As Object, e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            If TypeOf Tabelle.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn AndAlso Not Tabelle.Columns(e.ColumnIndex).ReadOnly Then
+                ' A check box reports its toggle at once (Text is the new state), then the value is stored.
+                Dim haken = Zelle(e.RowIndex, e.ColumnIndex)
+                RaiseEvent CellChange(Me, New CellEventArgs(haken))
+                haken.Value = Tabelle.Rows(e.RowIndex).Cells(e.ColumnIndex).EditedFormattedValue
+                Return
+            End If
             If Not TypeOf Tabelle.Columns(e.ColumnIndex) Is DataGridViewButtonColumn Then Return
             Tabelle.EndEdit()
             RaiseEvent ClickCellButton(Me, New CellEventArgs(Zelle(e.RowIndex, e.ColumnIndex)))
@@ -315,7 +322,10 @@ Namespace Infragistics.Win.UltraWinGrid
         Private Sub ZeileBetreten(sender As Object, e As DataGridViewCellEventArgs)
             If internTiefe > 0 OrElse e.RowIndex < 0 OrElse e.RowIndex >= Tabelle.Rows.Count Then Return
             Dim ansicht = TryCast(Tabelle.Rows(e.RowIndex).DataBoundItem, DataRowView)
-            If ansicht IsNot Nothing Then RaiseEvent BeforeRowActivate(Me, New RowEventArgs(New UltraGridRow(Me, ansicht.Row)))
+            ' Only a change of row activates (the DataGridView also reports moves within the row).
+            If ansicht Is Nothing OrElse ansicht.Row Is aktiveZeile Then Return
+            aktiveZeile = ansicht.Row
+            RaiseEvent BeforeRowActivate(Me, New RowEventArgs(New UltraGridRow(Me, ansicht.Row)))
         End Sub
 
         ''' <summary>Text and list editors report each change of their text as CellChange.</summary>
@@ -326,6 +336,9 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
             editor = e.Control
             If TypeOf editor Is ComboBox Then
+                ' An empty cell shows an empty list box, so that picking any entry is a change.
+                Dim wert = Tabelle.CurrentCell.Value
+                If wert Is Nothing OrElse TypeOf wert Is DBNull Then DirectCast(editor, ComboBox).SelectedIndex = -1
                 AddHandler DirectCast(editor, ComboBox).SelectedIndexChanged, AddressOf EditorGeaendert
             Else
                 AddHandler editor.TextChanged, AddressOf EditorGeaendert
@@ -335,14 +348,6 @@ Namespace Infragistics.Win.UltraWinGrid
         Private Sub EditorGeaendert(sender As Object, e As EventArgs)
             If internTiefe > 0 OrElse Tabelle.CurrentCell Is Nothing OrElse Not Tabelle.IsCurrentCellInEditMode OrElse sender IsNot Tabelle.EditingControl Then Return
             RaiseEvent CellChange(Me, New CellEventArgs(Zelle(Tabelle.CurrentCell.RowIndex, Tabelle.CurrentCell.ColumnIndex)))
-        End Sub
-
-        ''' <summary>A check box reports its toggle at once.</summary>
-        Private Sub ZelleGeaendert(sender As Object, e As EventArgs)
-            If internTiefe > 0 OrElse Not TypeOf Tabelle.CurrentCell Is DataGridViewCheckBoxCell OrElse Not Tabelle.IsCurrentCellDirty Then Return
-            Dim z = Zelle(Tabelle.CurrentCell.RowIndex, Tabelle.CurrentCell.ColumnIndex)
-            RaiseEvent CellChange(Me, New CellEventArgs(z))
-            Tabelle.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
 
         ''' <summary>A move or resize by the user is reported once, after the grid has settled.</summary>
