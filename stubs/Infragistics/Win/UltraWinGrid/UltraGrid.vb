@@ -29,6 +29,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private positionGemeldet As Boolean
         Private neueZeileLaeuft As Boolean
         Private aktiveZeile As DataRow
+        Private ausrichtungen As String
         Private editor As Control
         Private ReadOnly ungebunden As New Dictionary(Of DataRow, Dictionary(Of String, Object))
         Private ReadOnly aussehen As New Dictionary(Of DataRow, Dictionary(Of String, Appearance))
@@ -55,6 +56,7 @@ Namespace Infragistics.Win.UltraWinGrid
             Controls.Add(Tabelle)
             Controls.Add(neuBox)
             AddHandler Tabelle.CellFormatting, AddressOf Formatieren
+            AddHandler Tabelle.CellPainting, AddressOf KopfZeichnen
             AddHandler Tabelle.DataError, Sub(s, e) e.ThrowException = False
             AddHandler Tabelle.CellContentClick, AddressOf KnopfGeklickt
             AddHandler Tabelle.RowEnter, AddressOf ZeileBetreten
@@ -223,6 +225,26 @@ Namespace Infragistics.Win.UltraWinGrid
             neuKnopf.Text = If(If(DisplayLayout.Bands.Count > 0, DisplayLayout.Bands(0).AddButtonCaption, Nothing), "Neu")
         End Sub
 
+        ''' <summary>Alignments and captions set by the program are shown once it is idle.</summary>
+        Private Sub Leerlauf(sender As Object, e As EventArgs)
+            If gebunden Is Nothing Then Return
+            Dim stand = String.Join("|", DisplayLayout.Bands(0).Columns.Cast(Of UltraGridColumn)().Select(Function(c) CInt(c.CellAppearance.TextHAlign) & CInt(c.Header.Appearance.TextHAlign) & c.Header.Caption))
+            If stand <> ausrichtungen Then
+                ausrichtungen = stand
+                Tabelle.Invalidate()
+            End If
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            AddHandler Application.Idle, AddressOf Leerlauf
+        End Sub
+
+        Protected Overrides Sub OnHandleDestroyed(e As EventArgs)
+            RemoveHandler Application.Idle, AddressOf Leerlauf
+            MyBase.OnHandleDestroyed(e)
+        End Sub
+
         Protected Overrides Sub OnLoad(e As EventArgs)
             MyBase.OnLoad(e)
             NeuBoxZeigen()
@@ -278,7 +300,10 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim c = DirectCast(Tabelle.Columns(e.ColumnIndex).Tag, UltraGridColumn)
             Dim zeile = TryCast(Tabelle.Rows(e.RowIndex).DataBoundItem, DataRowView)
             If c Is Nothing OrElse zeile Is Nothing Then Return
-            If c.Ungebunden Then
+            If c.Ungebunden AndAlso c.ButtonDisplayStyle = ButtonDisplayStyle.OnRowActivate AndAlso Tabelle.CurrentCell IsNot Nothing AndAlso Tabelle.CurrentCell.RowIndex <> e.RowIndex Then
+                e.Value = ""
+                e.FormattingApplied = True
+            ElseIf c.Ungebunden Then
                 Dim wert = UngebundenerWert(zeile.Row, c.Key)
                 e.Value = If(wert Is Nothing, If(c.Style = ColumnStyle.Button AndAlso c.NullText = "" AndAlso c.Header.Caption = "", c.Key, c.NullText), wert.ToString())
                 e.FormattingApplied = True
@@ -296,13 +321,23 @@ Namespace Infragistics.Win.UltraWinGrid
                 End If
             End If
             e.CellStyle.Alignment = Ausrichtung(c.CellAppearance.TextHAlign)
-            Dim kopf = Ausrichtung(c.Header.Appearance.TextHAlign)
-            If c.Spalte.HeaderCell.Style.Alignment <> kopf Then c.Spalte.HeaderCell.Style.Alignment = kopf
             Dim a As Dictionary(Of String, Appearance) = Nothing
             Dim eigen As Appearance = Nothing
             If aussehen.TryGetValue(zeile.Row, a) AndAlso a.TryGetValue(c.Key.ToLowerInvariant(), eigen) AndAlso Not eigen.BackColor.IsEmpty Then
                 e.CellStyle.BackColor = eigen.BackColor
             End If
+        End Sub
+
+        ''' <summary>Headers are drawn with their caption's line breaks and the header alignment.</summary>
+        Private Sub KopfZeichnen(sender As Object, e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex <> -1 OrElse e.ColumnIndex < 0 Then Return
+            Dim c = TryCast(Tabelle.Columns(e.ColumnIndex).Tag, UltraGridColumn)
+            If c Is Nothing Then Return
+            e.PaintBackground(e.CellBounds, False)
+            Dim lage = If(c.Header.Appearance.TextHAlign = HAlign.Center, TextFormatFlags.HorizontalCenter, If(c.Header.Appearance.TextHAlign = HAlign.Right, TextFormatFlags.Right, TextFormatFlags.Left))
+            Dim rahmen = Rectangle.Inflate(e.CellBounds, -3, -2)
+            TextRenderer.DrawText(e.Graphics, c.Header.Caption, e.CellStyle.Font, rahmen, e.CellStyle.ForeColor, lage Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
+            e.Handled = True
         End Sub
 
         Private Sub KnopfGeklickt(sender As Object, e As DataGridViewCellEventArgs)
@@ -325,6 +360,7 @@ Namespace Infragistics.Win.UltraWinGrid
             ' Only a change of row activates (the DataGridView also reports moves within the row).
             If ansicht Is Nothing OrElse ansicht.Row Is aktiveZeile Then Return
             aktiveZeile = ansicht.Row
+            Tabelle.Invalidate()
             RaiseEvent BeforeRowActivate(Me, New RowEventArgs(New UltraGridRow(Me, ansicht.Row)))
         End Sub
 
@@ -336,9 +372,10 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
             editor = e.Control
             If TypeOf editor Is ComboBox Then
-                ' An empty cell shows an empty list box, so that picking any entry is a change.
+                ' The list box starts on the cell's entry (none for an empty cell), so that picking another is a change.
                 Dim wert = Tabelle.CurrentCell.Value
-                If wert Is Nothing OrElse TypeOf wert Is DBNull Then DirectCast(editor, ComboBox).SelectedIndex = -1
+                Dim liste = DirectCast(editor, ComboBox)
+                liste.SelectedIndex = liste.Items.Cast(Of Object)().ToList().FindIndex(Function(i) Object.Equals(TryCast(i, ValueListItem)?.DataValue, wert))
                 AddHandler DirectCast(editor, ComboBox).SelectedIndexChanged, AddressOf EditorGeaendert
             Else
                 AddHandler editor.TextChanged, AddressOf EditorGeaendert
