@@ -151,6 +151,27 @@ Public Class TabellenFelderTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Spalte_verschieben_speichert_die_Layouts()
+        Dim db = NeueDatenbank()
+        Dim platz As Integer
+        Dim f = Oeffnen(db)
+        Try
+            Dgv(f.TabelleObjekte).Columns("Baujahr").DisplayIndex = 0
+            Assert.True(Warten(Function() CLng(Sql(db, "SELECT COUNT(*) FROM Einstellungen WHERE alledaten IS NOT NULL")) = 3))
+            platz = Vorschau(f.TabelleObjekte, "Baujahr").Header.VisiblePosition
+            Assert.True(platz < 9)
+        Finally
+            f.Close()
+        End Try
+        f = Oeffnen(db)
+        Try
+            Assert.Equal(platz, Vorschau(f.TabelleObjekte, "Baujahr").Header.VisiblePosition)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("Textfeld", 130, False)>
     <InlineData("Datum", 7, False)>

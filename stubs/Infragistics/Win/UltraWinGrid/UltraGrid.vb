@@ -152,7 +152,7 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         ''' <summary>Matches band 0's columns to the table's (by key, ignoring case) and builds the shown columns.</summary>
-        Private Sub Spaltenbau()
+        Friend Sub Spaltenbau()
             Intern(Sub()
                        Dim band = DisplayLayout.Bands(0)
                        For Each c As UltraGridColumn In band.Columns
@@ -176,12 +176,9 @@ Namespace Infragistics.Win.UltraWinGrid
                            c.DataType = dc.DataType
                        Next
                        Tabelle.DataSource = gebunden
-                       For Each c As UltraGridColumn In band.Columns
+                       ' Added in their visible order, so that each column's place is its index.
+                       For Each c In band.Columns.Cast(Of UltraGridColumn)().OrderBy(Function(x) x.Header.VisiblePosition).ToList()
                            If c.Ungebunden OrElse gebunden.Columns.Contains(c.Key) Then Tabelle.Columns.Add(Anzeigespalte(c, dc:=If(c.Ungebunden, Nothing, gebunden.Columns(c.Key))))
-                       Next
-                       Dim reihe = band.Columns.Cast(Of UltraGridColumn)().Where(Function(c) c.Spalte IsNot Nothing).OrderBy(Function(c) c.Header.VisiblePosition).Select(Function(c) c.Spalte).ToList()
-                       For i = 0 To reihe.Count - 1
-                           reihe(i).DisplayIndex = i
                        Next
                        KopfHoehe()
                    End Sub)

@@ -110,13 +110,14 @@ Namespace Infragistics.Win.UltraWinGrid
             w.Write(band.ColHeaderLines)
             w.Write(CInt(Override.CellClickAction))
             w.Write(band.Columns.Count)
+            Dim reihe = band.Columns.Cast(Of UltraGridColumn)().OrderBy(Function(c) c.Header.VisiblePosition).ToList()
             For Each c As UltraGridColumn In band.Columns
                 w.Write(c.Key)
                 w.Write(c.Header.Caption)
                 w.Write(c.Hidden)
                 w.Write(CInt(c.CellAppearance.TextHAlign))
                 w.Write(CInt(c.Header.Appearance.TextHAlign))
-                w.Write(c.Header.VisiblePosition)
+                w.Write(reihe.IndexOf(c))
                 w.Write(c.Width)
             Next
             w.Flush()
@@ -139,6 +140,10 @@ Namespace Infragistics.Win.UltraWinGrid
                 Return
             End Try
             Dim band = Bands(0)
+            ' The shown columns are built anew in the loaded order.
+            For Each c As UltraGridColumn In band.Columns
+                c.Festhalten()
+            Next
             Grid.Intern(Sub()
                             band.ColHeaderLines = zeilen
                             Override.CellClickAction = CType(klick, CellClickAction)
@@ -159,6 +164,7 @@ Namespace Infragistics.Win.UltraWinGrid
                                 reihe(i).Header.VisiblePosition = i
                             Next
                         End Sub)
+            Grid.Spaltenbau()
         End Sub
     End Class
 
