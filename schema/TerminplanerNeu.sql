@@ -109,3 +109,18 @@ CREATE TABLE Termine (
     EventType INT,
     ETag TEXT(255)
 );
+
+-- The object table, as in the old database; the import of an older version (004_Importieren) replaces it by the old one.
+CREATE TABLE Objekte (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    KDID INT,
+    Objekt TEXT(255),
+    Mieter TEXT(255),
+    Etage TEXT(255),
+    Kontakt TEXT(255),
+    "Gerätetyp" TEXT(255),
+    Monteur TEXT(255),
+    letzteWartung DATETIME,
+    "nächsteWartung" DATETIME,
+    Bemerkung TEXT
+);

@@ -32,6 +32,8 @@ Namespace Jet
             Dim m = Regex.Match(sql, "^\s*SELECT\s+\*\s+INTO\s+\[?([^\]\s]+)\]?\s+FROM\s+\[([^\]]+)\]\.\[([^\]]+)\]\s*;?\s*$", RegexOptions.IgnoreCase)
             If Not m.Success Then Return False
             Dim ziel = m.Groups(1).Value, quelle = m.Groups(3).Value
+            ' Like Jet, a missing source file is an error (SQLite's ATTACH would create it).
+            If Not IO.File.Exists(m.Groups(2).Value) Then Throw New SqliteException("Die Datei '" & m.Groups(2).Value & "' konnte nicht gefunden werden.")
             Ausfuehren(cn, "ATTACH DATABASE ? AS jetquelle", m.Groups(2).Value)
             Try
                 Dim definition = CStr(Wert(cn, "SELECT sql FROM jetquelle.sqlite_master WHERE type='table' AND name=? COLLATE NOCASE", quelle))
