@@ -45,6 +45,7 @@ Public Class GoogleSynchonTests
         RemoveHandler GoogleSynchon.GoogleVerbunden, AddressOf BeiVerbunden
         server.Beenden()
         Environment.CurrentDirectory = altesVerzeichnis
+        Directory.Delete(ordner, True)
     End Sub
 
     Private Sub BeiStart(ja As Boolean)
