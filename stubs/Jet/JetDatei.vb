@@ -27,8 +27,15 @@ Namespace Jet
         ''' <summary>
         ''' Runs a Jet statement that SQLite does not know; returns False when the statement is plain SQL for SQLite.
         ''' SELECT * INTO t FROM [file].[s] copies table s (its definition and rows) from the other file.
+        ''' UPDATE t SET t.c = ... drops the table's name before the column.
         ''' </summary>
         Public Function JetAusfuehren(cn As SqliteConnection, sql As String, ByRef anzahl As Integer) As Boolean
+            ' UPDATE t SET t.c = '...' (no parameters): SQLite takes the column without the table's name.
+            Dim u = Regex.Match(sql, "^\s*UPDATE\s+(\w+)\s+SET\s+\1\.", RegexOptions.IgnoreCase)
+            If u.Success AndAlso Not sql.Contains("?") Then
+                anzahl = Ausfuehren(cn, Regex.Replace(sql, "\b" & u.Groups(1).Value & "\.", "", RegexOptions.IgnoreCase))
+                Return True
+            End If
             Dim m = Regex.Match(sql, "^\s*SELECT\s+\*\s+INTO\s+\[?([^\]\s]+)\]?\s+FROM\s+\[([^\]]+)\]\.\[([^\]]+)\]\s*;?\s*$", RegexOptions.IgnoreCase)
             If Not m.Success Then Return False
             Dim ziel = m.Groups(1).Value, quelle = m.Groups(3).Value
