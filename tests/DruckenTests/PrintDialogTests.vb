@@ -136,15 +136,26 @@ Public Class PrintDialogTests
     <Fact>
     Public Sub D3_Vorschau_ZeigtTermineAufSeiten()
         Dim f = Öffnen()
-        Dim a = Aufzeichnen()
         Application.DoEvents()
-        a.Seiten.Clear()
+        Dim a As New Aufzeichner(f)
+        f.UltraSchedulePrintDocument1.CreationFilter = a
+        Dim weiss = 0
         Dim ende = Date.Now.AddSeconds(10)
-        Dim uhr As New Timer With {.Interval = 100}
-        AddHandler uhr.Tick, Sub() If f.PrintPreviewDialog1.Visible AndAlso (a.Seiten.Count > 0 OrElse Date.Now > ende) Then f.PrintPreviewDialog1.Close()
+        Dim uhr As New Timer With {.Interval = 200}
+        AddHandler uhr.Tick,
+            Sub()
+                Dim vorschau = f.PrintPreviewDialog1.PrintPreviewControl
+                If Not f.PrintPreviewDialog1.Visible Then Return
+                Using bild As New Bitmap(vorschau.Width, vorschau.Height)
+                    vorschau.DrawToBitmap(bild, New Rectangle(Point.Empty, bild.Size))
+                    weiss = Enumerable.Range(0, 100).Count(Function(i) bild.GetPixel(bild.Width * i \ 100, bild.Height \ 4).ToArgb() = Color.White.ToArgb())
+                End Using
+                If weiss > 0 OrElse Date.Now > ende Then f.PrintPreviewDialog1.Close()
+            End Sub
         uhr.Start()
         f.btnPrintPreview.PerformClick()
         uhr.Stop()
+        Assert.True(weiss > 10, "keine Seite in der Vorschau")
         Dim texte = TexteAus(a.Seiten)
         Assert.Contains("09:00 Probenahme", texte)
         Assert.Contains("10:00 Messung Brunnen", texte)

@@ -19,6 +19,14 @@ Namespace Infragistics.Win
         Public Property Font As Font
         Public Property BoldFont As Font
         Public Property MapColor As Func(Of Color, Color) = Function(c) c
+        ''' <summary>Where the elements' origin lies on the page (drawn by offset, not by a transform: libgdiplus places
+        ''' printed text wrongly under a translation).</summary>
+        Public Property Offset As Point
+
+        Public Function OnPage(r As Rectangle) As Rectangle
+            r.Offset(Offset)
+            Return r
+        End Function
     End Class
 
     Public Class UIElement
@@ -91,7 +99,7 @@ Namespace Infragistics.Win
         ''' <summary>Draws the element and its children inside clip; an element without area is not drawn.</summary>
         Public Sub Draw(p As UIElementDrawParams, clip As Rectangle)
             If Rect.Width <= 0 OrElse Rect.Height <= 0 Then Return
-            Dim bereich = Rectangle.Intersect(clip, Rect)
+            Dim bereich = Rectangle.Intersect(clip, p.OnPage(Rect))
             If bereich.IsEmpty Then Return
             Dim alt = p.Graphics.Clip
             p.Graphics.SetClip(bereich)
@@ -105,14 +113,15 @@ Namespace Infragistics.Win
         Protected Overridable Sub DrawSelf(p As UIElementDrawParams)
             If Not Appearance.BackColor.IsEmpty Then
                 Using pinsel As New SolidBrush(p.MapColor(Appearance.BackColor))
-                    p.Graphics.FillRectangle(pinsel, Rect)
+                    p.Graphics.FillRectangle(pinsel, p.OnPage(Rect))
                 End Using
             End If
             If BorderStyle <> UIElementBorderStyle.None Then
                 Dim farbe = If(Appearance.BorderColor.IsEmpty, Color.Gray, Appearance.BorderColor)
                 Using stift As New Pen(p.MapColor(farbe))
                     If BorderStyle = UIElementBorderStyle.Dotted Then stift.DashStyle = Drawing2D.DashStyle.Dot
-                    p.Graphics.DrawRectangle(stift, Rect.X, Rect.Y, Rect.Width - 1, Rect.Height - 1)
+                    Dim r = p.OnPage(Rect)
+                    p.Graphics.DrawRectangle(stift, r.X, r.Y, r.Width - 1, r.Height - 1)
                 End Using
             End If
         End Sub
@@ -134,13 +143,14 @@ Namespace Infragistics.Win
             MyBase.DrawSelf(p)
             If String.IsNullOrEmpty(Text) Then Return
             Using format As New StringFormat()
-                If Not (MultiLine AndAlso WrapText) Then format.FormatFlags = StringFormatFlags.NoWrap
+                ' The element's area clips (NoClip: libgdiplus drops lines it finds too high for a printer's layout box).
+                format.FormatFlags = StringFormatFlags.NoClip Or If(MultiLine AndAlso WrapText, 0, StringFormatFlags.NoWrap)
                 format.Trimming = StringTrimming.EllipsisCharacter
                 format.Alignment = If(Appearance.TextHAlign = HAlign.Center, StringAlignment.Center, If(Appearance.TextHAlign = HAlign.Right, StringAlignment.Far, StringAlignment.Near))
                 Dim zeile = If(MultiLine, Text, Text.Replace(vbCr, "").Replace(vbLf, " "))
                 Dim schrift = If(Appearance.FontData.Bold = DefaultableBoolean.True, p.BoldFont, p.Font)
                 Using pinsel As New SolidBrush(p.MapColor(If(Appearance.ForeColor.IsEmpty, Color.Black, Appearance.ForeColor)))
-                    p.Graphics.DrawString(zeile, schrift, pinsel, RectangleF.op_Implicit(RectInsideBorders), format)
+                    p.Graphics.DrawString(zeile, schrift, pinsel, RectangleF.op_Implicit(p.OnPage(RectInsideBorders)), format)
                 End Using
             End Using
         End Sub
@@ -166,7 +176,7 @@ Namespace Infragistics.Win
 
         Protected Overrides Sub DrawSelf(p As UIElementDrawParams)
             MyBase.DrawSelf(p)
-            If Image IsNot Nothing Then p.Graphics.DrawImage(Image, Rect)
+            If Image IsNot Nothing Then p.Graphics.DrawImage(Image, p.OnPage(Rect))
         End Sub
     End Class
 

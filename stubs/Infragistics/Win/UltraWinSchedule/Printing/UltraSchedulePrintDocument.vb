@@ -103,13 +103,24 @@ Namespace Infragistics.Win.UltraWinSchedule
                 Dim wurzel As New SchedulePrintControlUIElement() With {.Rect = New Rectangle(0, 0, rand.Width, rand.Height - Header.Height - Footer.Height)}
                 Aufbauen(wurzel, _seiten(_nummer))
                 wurzel.CreateChildElements(CreationFilter)
+                If _gerät Then
+                    e.Graphics.ResetTransform()
+                    e.Graphics.PageUnit = GraphicsUnit.Point
+                    e.Graphics.ScaleTransform(0.72F, 0.72F)
+                End If
                 Dim zustand = e.Graphics.Save()
-                e.Graphics.TranslateTransform(rand.X, rand.Y + Header.Height)
                 Using schrift As New Font("Arial", 8), fett As New Font("Arial", 8, FontStyle.Bold)
-                    Dim p As New UIElementDrawParams With {.Graphics = e.Graphics, .Font = schrift, .BoldFont = fett, .MapColor = AddressOf Farbe}
-                    wurzel.Draw(p, New Rectangle(-rand.X, -rand.Y - Header.Height, e.PageBounds.Width, e.PageBounds.Height))
+                    Dim p As New UIElementDrawParams With {.Graphics = e.Graphics, .Font = schrift, .BoldFont = fett, .MapColor = AddressOf Farbe,
+                                                           .Offset = New Point(rand.X, rand.Y + Header.Height)}
+                    wurzel.Draw(p, New Rectangle(0, 0, 10000, 10000))
                 End Using
                 e.Graphics.Restore(zustand)
+            End If
+            ' Mono leaves PrintableArea empty; like Windows it is the page less the printer's hard margins.
+            Dim ps = e.PageSettings
+            If ps.PrintableArea.Width = 0 Then
+                GetType(PageSettings).GetField("printableArea", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(ps,
+                    New RectangleF(ps.HardMarginX, ps.HardMarginY, e.PageBounds.Width - 2 * ps.HardMarginX, e.PageBounds.Height - 2 * ps.HardMarginY))
             End If
             MyBase.OnPrintPage(e)
             _nummer += 1
@@ -126,6 +137,49 @@ Namespace Infragistics.Win.UltraWinSchedule
             End Select
             Return c
         End Function
+
+#Region "Mono"
+        ' Under Mono a preview control puts its preview controller into the document and keeps it there, so the other
+        ' preview (the dialog) and Print would draw into that preview; preview pages come in the paper's portrait size,
+        ' and on the printer's graphics only points scaled to hundredths of an inch put lines and text in place.
+        Private Shared ReadOnly UnterMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+        Private _gerät As Boolean
+
+        ' Holds the document's place between prints; the next preview control puts its own controller in.
+        Private Class Freigegeben
+            Inherits PrintController
+        End Class
+
+        ''' <summary>Prints on the printer (under Mono past a controller a preview control left in the document).</summary>
+        Public Shadows Sub Print()
+            Dim vorher = PrintController
+            If UnterMono AndAlso (TypeOf vorher Is PrintControllerWithStatusDialog OrElse TypeOf vorher Is Freigegeben) Then PrintController = New StandardPrintController()
+            _gerät = UnterMono AndAlso TypeOf PrintController Is StandardPrintController
+            Try
+                MyBase.Print()
+            Finally
+                _gerät = False
+                PrintController = vorher
+            End Try
+        End Sub
+
+        Protected Overrides Sub OnEndPrint(e As PrintEventArgs)
+            MyBase.OnEndPrint(e)
+            If UnterMono AndAlso TypeOf PrintController Is PrintControllerWithStatusDialog Then
+                PrintController.OnEndPrint(Me, e)
+                PrintController = New Freigegeben()
+            End If
+        End Sub
+
+        Protected Overrides Sub OnQueryPageSettings(e As QueryPageSettingsEventArgs)
+            MyBase.OnQueryPageSettings(e)
+            Dim ps = e.PageSettings
+            If UnterMono AndAlso Not _gerät AndAlso ps.Landscape Then
+                ps.PaperSize = New PaperSize(ps.PaperSize.PaperName, ps.PaperSize.Height, ps.PaperSize.Width)
+                ps.Landscape = False
+            End If
+        End Sub
+#End Region
 
 #Region "Pages"
         ' The days to print: the chosen dates, or the planner's active day (its month for the timeline).
