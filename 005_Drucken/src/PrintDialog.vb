@@ -304,6 +304,7 @@ Public Class PrintDialog
         For Each calOwner As Owner In UltraCalendarInfo1.Owners
 
             If calOwner.Name = "[unbenannte Person]" Then
+                If calOwner.Visible = True Then Teilnehmer.Add(calOwner.Key)
             Else
 
                 '' save owner's visibilty and display in parameter collection if true

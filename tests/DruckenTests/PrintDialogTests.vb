@@ -221,7 +221,7 @@ Public Class PrintDialogTests
         f.UltraComboEditorMitarbeiter.SelectedIndex = 2
         Assert.Equal("clara", Sichtbar())
         f.btnClose.PerformClick()
-        Assert.Equal("anna,bernd,clara", Sichtbar())
+        Assert.Equal("{unassigned_owner},anna,bernd,clara", Sichtbar())
         f.Close()
     End Sub
 
