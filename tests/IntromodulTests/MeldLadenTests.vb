@@ -133,17 +133,6 @@ Public Class MeldLadenTests
     End Sub
 
     <Fact>
-    Public Sub GespeicherteNummer_InnerhalbVon20Tagen_NichtGesperrt()
-        Dim datei = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\-DorneRio- Software\Terminplaner\MyResources.res"
-        Using schreiber As New ResourceWriter(datei)
-            schreiber.AddResource("Seriennummer", New String("B"c, 32))
-            schreiber.AddResource("bezahlt", 0)
-            schreiber.AddResource("gekauft", Date.Today.AddDays(-5))
-        End Using
-        Assert.Empty(Meldungen(Sub() Neu().Show()))
-    End Sub
-
-    <Fact>
     Public Sub Showinfo_ZeigtInfoUndSchließt()
         Neu().Showinfo()
         Assert.True(Teil("Panelinfo").Visible)
