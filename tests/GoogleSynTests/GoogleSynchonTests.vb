@@ -190,6 +190,7 @@ Public Class GoogleSynchonTests
         Assert.True(ganztags.AllDayEvent)
         Assert.Equal(#12/30/2026#, ganztags.StartDateTime)
         Assert.Null(ganztags.Recurrence)
+        Assert.Single(sync.GetBitmapsForAppointment(ganztags))
     End Sub
 
     <Fact>

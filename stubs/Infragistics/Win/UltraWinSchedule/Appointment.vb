@@ -14,7 +14,16 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Property AllDayEvent As Boolean
         Public Property Subject As String = String.Empty
         Public Property Location As String = String.Empty
-        Public Property Description As String = String.Empty
+        Private _description As String = String.Empty
+        ' Nothing is kept as an empty text, as the appointment's readers expect.
+        Public Property Description As String
+            Get
+                Return _description
+            End Get
+            Set(value As String)
+                _description = If(value, String.Empty)
+            End Set
+        End Property
         Public Property DataKey As Object
         Public Property Tag As Object
         Public Property Recurrence As AppointmentRecurrence
