@@ -152,21 +152,30 @@ Public Class TabellenFelderTests
     End Sub
 
     <Fact>
-    Public Sub Spalte_verschieben_speichert_die_Layouts()
+    Public Sub Spalte_ziehen_verschiebt_sie_und_speichert_die_Layouts()
         Dim db = NeueDatenbank()
         Dim platz As Integer
         Dim f = Oeffnen(db)
         Try
-            Dgv(f.TabelleObjekte).Columns("Baujahr").DisplayIndex = 0
+            ' The header of Baujahr pressed, then released over the header of Objekt, as a mouse does it.
+            Dim tabelle = Dgv(f.TabelleObjekte)
+            Dim maus = Sub(art As String, spalte As String)
+                           Dim r = tabelle.GetCellDisplayRectangle(tabelle.Columns(spalte).Index, -1, False)
+                           GetType(Control).GetMethod("OnMouse" & art, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tabelle, {New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)})
+                       End Sub
+            platz = Vorschau(f.TabelleObjekte, "Objekt").Header.VisiblePosition
+            maus("Down", "Baujahr")
+            maus("Up", "Objekt")
+            Assert.Equal(platz, Vorschau(f.TabelleObjekte, "Baujahr").Header.VisiblePosition)
+            Assert.Equal(platz + 1, Vorschau(f.TabelleObjekte, "Objekt").Header.VisiblePosition)
             Assert.True(Warten(Function() CLng(Sql(db, "SELECT COUNT(*) FROM Einstellungen WHERE alledaten IS NOT NULL")) = 3))
-            platz = Vorschau(f.TabelleObjekte, "Baujahr").Header.VisiblePosition
-            Assert.True(platz < 9)
         Finally
             f.Close()
         End Try
         f = Oeffnen(db)
         Try
             Assert.Equal(platz, Vorschau(f.TabelleObjekte, "Baujahr").Header.VisiblePosition)
+            Assert.Equal(platz + 1, Vorschau(f.TabelleObjekte, "Objekt").Header.VisiblePosition)
         Finally
             f.Close()
         End Try

@@ -31,6 +31,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private aktiveZeile As DataRow
         Private ausrichtungen As String
         Private editor As Control
+        Private gezogeneSpalte As Integer = -1
         Private ReadOnly ungebunden As New Dictionary(Of DataRow, Dictionary(Of String, Object))
         Private ReadOnly aussehen As New Dictionary(Of DataRow, Dictionary(Of String, Appearance))
 
@@ -41,7 +42,6 @@ Namespace Infragistics.Win.UltraWinGrid
                 .AutoGenerateColumns = False
                 .AllowUserToAddRows = False
                 .AllowUserToDeleteRows = False
-                .AllowUserToOrderColumns = True
                 .RowHeadersWidth = 25
                 .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
                 .BackgroundColor = SystemColors.Window
@@ -63,6 +63,8 @@ Namespace Infragistics.Win.UltraWinGrid
             AddHandler Tabelle.EditingControlShowing, AddressOf EditorGezeigt
             AddHandler Tabelle.ColumnDisplayIndexChanged, Sub(s, e) PositionGeaendert(PosChanged.Moved)
             AddHandler Tabelle.ColumnWidthChanged, Sub(s, e) PositionGeaendert(PosChanged.Sized)
+            AddHandler Tabelle.MouseDown, AddressOf KopfGedrueckt
+            AddHandler Tabelle.MouseUp, AddressOf KopfLosgelassen
             AddHandler neuKnopf.Click, Sub(s, e) NeueZeile()
         End Sub
 
@@ -382,6 +384,35 @@ Namespace Infragistics.Win.UltraWinGrid
         Private Sub EditorGeaendert(sender As Object, e As EventArgs)
             If internTiefe > 0 OrElse Tabelle.CurrentCell Is Nothing OrElse Not Tabelle.IsCurrentCellInEditMode OrElse sender IsNot Tabelle.EditingControl Then Return
             RaiseEvent CellChange(Me, New CellEventArgs(Zelle(Tabelle.CurrentCell.RowIndex, Tabelle.CurrentCell.ColumnIndex)))
+        End Sub
+
+        ''' <summary>A column header pressed and released over another column's header moves the column to that place.</summary>
+        Private Sub KopfGedrueckt(sender As Object, e As MouseEventArgs)
+            Dim treffer = Tabelle.HitTest(e.X, e.Y)
+            ' Over a column's border (sizing cursor) the press resizes it.
+            gezogeneSpalte = If(treffer.Type = DataGridViewHitTestType.ColumnHeader AndAlso Tabelle.Cursor Is Cursors.Default, treffer.ColumnIndex, -1)
+        End Sub
+
+        Private Sub KopfLosgelassen(sender As Object, e As MouseEventArgs)
+            Dim treffer = Tabelle.HitTest(e.X, e.Y)
+            If gezogeneSpalte >= 0 AndAlso treffer.Type = DataGridViewHitTestType.ColumnHeader AndAlso treffer.ColumnIndex <> gezogeneSpalte Then
+                ' The columns are built anew in the new order, as for a loaded layout: Mono's DataGridView puts a
+                ' column whose DisplayIndex is set one place short.
+                Dim gezogen = CType(Tabelle.Columns(gezogeneSpalte).Tag, UltraGridColumn)
+                Dim reihe = DisplayLayout.Bands(0).Columns.Cast(Of UltraGridColumn)().OrderBy(Function(c) c.Header.VisiblePosition).ToList()
+                Dim ziel = reihe.IndexOf(CType(Tabelle.Columns(treffer.ColumnIndex).Tag, UltraGridColumn))
+                reihe.Remove(gezogen)
+                reihe.Insert(ziel, gezogen)
+                Intern(Sub()
+                           For i = 0 To reihe.Count - 1
+                               reihe(i).Festhalten()
+                               reihe(i).Header.VisiblePosition = i
+                           Next
+                       End Sub)
+                Spaltenbau()
+                PositionGeaendert(PosChanged.Moved)
+            End If
+            gezogeneSpalte = -1
         End Sub
 
         ''' <summary>A move or resize by the user is reported once, after the grid has settled.</summary>
