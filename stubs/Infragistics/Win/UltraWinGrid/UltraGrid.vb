@@ -153,6 +153,17 @@ Namespace Infragistics.Win.UltraWinGrid
             Spaltenbau()
         End Sub
 
+        ''' <summary>The shown columns built anew in the given order; what the user changed on them is kept first.</summary>
+        Friend Sub Spaltenfolge(reihe As List(Of UltraGridColumn))
+            Intern(Sub()
+                       For i = 0 To reihe.Count - 1
+                           reihe(i).Festhalten()
+                           reihe(i).Header.VisiblePosition = i
+                       Next
+                   End Sub)
+            Spaltenbau()
+        End Sub
+
         ''' <summary>Matches band 0's columns to the table's (by key, ignoring case) and builds the shown columns.</summary>
         Friend Sub Spaltenbau()
             Intern(Sub()
@@ -403,13 +414,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 Dim ziel = reihe.IndexOf(CType(Tabelle.Columns(treffer.ColumnIndex).Tag, UltraGridColumn))
                 reihe.Remove(gezogen)
                 reihe.Insert(ziel, gezogen)
-                Intern(Sub()
-                           For i = 0 To reihe.Count - 1
-                               reihe(i).Festhalten()
-                               reihe(i).Header.VisiblePosition = i
-                           Next
-                       End Sub)
-                Spaltenbau()
+                Spaltenfolge(reihe)
                 PositionGeaendert(PosChanged.Moved)
             End If
             gezogeneSpalte = -1

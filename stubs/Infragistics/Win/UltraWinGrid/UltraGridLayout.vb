@@ -144,6 +144,7 @@ Namespace Infragistics.Win.UltraWinGrid
             For Each c As UltraGridColumn In band.Columns
                 c.Festhalten()
             Next
+            Dim reihe As List(Of UltraGridColumn) = Nothing
             Grid.Intern(Sub()
                             band.ColHeaderLines = zeilen
                             Override.CellClickAction = CType(klick, CellClickAction)
@@ -159,12 +160,9 @@ Namespace Infragistics.Win.UltraWinGrid
                                 geladen.Add(c)
                             Next
                             ' Loaded columns in their saved order, the others after them.
-                            Dim reihe = geladen.Concat(band.Columns.Cast(Of UltraGridColumn)().Except(geladen).OrderBy(Function(c) c.Header.VisiblePosition)).ToList()
-                            For i = 0 To reihe.Count - 1
-                                reihe(i).Header.VisiblePosition = i
-                            Next
+                            reihe = geladen.Concat(band.Columns.Cast(Of UltraGridColumn)().Except(geladen).OrderBy(Function(c) c.Header.VisiblePosition)).ToList()
                         End Sub)
-            Grid.Spaltenbau()
+            Grid.Spaltenfolge(reihe)
         End Sub
     End Class
 
