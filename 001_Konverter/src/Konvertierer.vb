@@ -50,7 +50,7 @@ Public Class Konvertierer
         LabelInfo.Text = ""
     End Sub
 
-    Private Sub LabelNeu_TextChanged(sender As Object, e As EventArgs) Handles LabelNeu.TextChanged
+    Private Sub LabelNeu_TextChanged(sender As Object, e As EventArgs) Handles LabelNeu.TextChanged, Labelalt.TextChanged
         If LabelNeu.Text.Length > 0 And Labelalt.Text.Length > 0 Then
             ButtonKonvert.Enabled = True
         End If

@@ -155,7 +155,7 @@ Public Class KonvertiererTests
     End Sub
 
     <Fact>
-    Public Sub Ein_fehlender_Pfad_sperrt_den_Knopf()
+    Public Sub Ein_fehlender_Pfad_sperrt_den_Knopf_bis_neu_gewaehlt()
         Einstellungen("1111100", "8", "9")
 
         Dim texte = Konvertieren(Path.Combine(ordner, "fehlt.dornerio"))
@@ -164,6 +164,12 @@ Public Class KonvertiererTests
         Assert.Equal("bei der Überprüfung der Pfade und Dateien ist ein Fehler aufgetreten.", form.LabelInfo.Text)
         Assert.False(form.ButtonKonvert.Enabled)
         Assert.Equal("0", Werte("SELECT count(*) FROM Einstellungen"))
+
+        ' The old file picked again, after the new one: the button is free once more.
+        form.Labelalt.Text = alt
+        Assert.True(form.ButtonKonvert.Enabled)
+        Assert.Single(Formhilfe.Meldungen(Sub() form.ButtonKonvert.PerformClick()))
+        Assert.Equal("1", Werte("SELECT count(*) FROM Einstellungen"))
     End Sub
 
     ' Arbeitstage (Mo..So) become the weekday mask Sunday = bit 0 ... Saturday = bit 6; hours in German notation.
