@@ -255,22 +255,24 @@ Public Class TabellenFelder
                 adocn.Open(Provider & aktuelleDatenbank)
                 adocat = New ADOX.Catalog
                 'objekte
-                If ADO_FieldExists(adocn, "Objekte", neuerName) = False Then
-                    ' Size 100 is passed for every type.
-                    If ADO_CreateField(adocn, "Objekte", neuerName, typ, 100) Then
-                        Me.FeldGrid.ActiveRow.Cells("Beschriftung1").Appearance.BackColor = Color.Empty
-                        Me.FeldGrid.ActiveRow.Cells("Beschriftung2").Appearance.BackColor = Color.Empty
-                        Me.FeldGrid.ActiveRow.Cells("anzeigen").Appearance.BackColor = Color.Empty
-                        Me.FeldGrid.ActiveRow.Cells("anzeigen1").Appearance.BackColor = Color.Empty
-                        Me.FeldGrid.ActiveRow.Cells("Textausrichtung").Appearance.BackColor = Color.Empty
-                        Feldangelegt()
+                Try
+                    If ADO_FieldExists(adocn, "Objekte", neuerName) = False Then
+                        ' Size 100 is passed for every type.
+                        If ADO_CreateField(adocn, "Objekte", neuerName, typ, 100) Then
+                            Me.FeldGrid.ActiveRow.Cells("Beschriftung1").Appearance.BackColor = Color.Empty
+                            Me.FeldGrid.ActiveRow.Cells("Beschriftung2").Appearance.BackColor = Color.Empty
+                            Me.FeldGrid.ActiveRow.Cells("anzeigen").Appearance.BackColor = Color.Empty
+                            Me.FeldGrid.ActiveRow.Cells("anzeigen1").Appearance.BackColor = Color.Empty
+                            Me.FeldGrid.ActiveRow.Cells("Textausrichtung").Appearance.BackColor = Color.Empty
+                            Feldangelegt()
+                        End If
+                    Else
+                        System.Windows.Forms.MessageBox.Show("Der von Ihnen eingegebene Feldname ist bereits vorhanden!", "Feldname bereits vorhanden!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
-                Else
-                    System.Windows.Forms.MessageBox.Show("Der von Ihnen eingegebene Feldname ist bereits vorhanden!", "Feldname bereits vorhanden!", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                End If
-
-                'Verbindung schließen.
-                adocn.Close()
+                Finally
+                    'Verbindung schließen.
+                    adocn.Close()
+                End Try
 
         End Select
     End Sub
