@@ -137,7 +137,7 @@ Public Class GoogleSynchon
 
 
         Dim Vergleich As String = _Termin.Tag.ID
-        For Each Dingsi In request.Execute().Items()
+        For Each Dingsi In AlleEreignisse(request)
 
             If Dingsi.ICalUID = Vergleich Then
                 Return Dingsi.Id
@@ -145,6 +145,18 @@ Public Class GoogleSynchon
         Next
         ' When no event has a matching ICalUID, "0" is returned as the ID.
         Return 0
+    End Function
+    ''' <summary>
+    ''' All events of the list request: Google returns them a page at a time.
+    ''' </summary>
+    Private Function AlleEreignisse(request As EventsResource.ListRequest) As List(Of [Event])
+        Dim Ereignisse As New List(Of [Event])
+        Do
+            Dim Seite As Events = request.Execute()
+            Ereignisse.AddRange(Seite.Items)
+            request.PageToken = Seite.NextPageToken
+        Loop While request.PageToken IsNot Nothing
+        Return Ereignisse
     End Function
     Public Function gibTermin(_Termin As Appointment) As Google.Apis.Calendar.v3.Data.Event
         Dim _Event As New Google.Apis.Calendar.v3.Data.Event()
@@ -239,7 +251,7 @@ Public Class GoogleSynchon
 
                     ziel_calend_ID = GibCalendarID(Owner.Name)
                     Dim request As EventsResource.ListRequest = service.Events.List(ziel_calend_ID)
-                    For Each Arbeits_Event In request.Execute().Items()
+                    For Each Arbeits_Event In AlleEreignisse(request)
                         GoogleItems.Add(Arbeits_Event.ICalUID)
 
                     Next
@@ -313,14 +325,15 @@ Public Class GoogleSynchon
             Dim allcalendars As IList(Of CalendarListEntry)
             For Each SatedFehlt As String In FehltItems
                 ' For each missing ID every calendar and every event are listed again. An event
-                ' found in several calendars is imported once per calendar.
+                ' found in several calendars is imported once, from the first.
                 allcalendars = service.CalendarList.List().Execute().Items
                 For Each calendar In allcalendars
                     Dim request As EventsResource.ListRequest = service.Events.List(calendar.Id)
-                    For Each Arbeits_Event In request.Execute().Items()
+                    For Each Arbeits_Event In AlleEreignisse(request)
 
-                        If Arbeits_Event.ICalUID.ToString = SatedFehlt.ToString Then
+                        If Arbeits_Event.ICalUID.ToString = SatedFehlt.ToString And AppoinItems.Contains(SatedFehlt) = False Then
                             GoogleTerminEintragen(Arbeits_Event, calendar.Id)
+                            AppoinItems.Add(SatedFehlt)
                         End If
                     Next
                 Next
@@ -352,14 +365,15 @@ Public Class GoogleSynchon
         End If
         For Each Owr As Owner In _UltraCalendar.Owners
 
-            ' The owner is found by the organizer's display name. If no owner matches, Eigentümer
-            ' stays Nothing and reading its Key below raises NullReferenceException.
+            ' The owner is found by the organizer's display name. An event whose organizer is no
+            ' owner, such as one from another user, is not taken over.
             If Owr.Name = CalendarEvent.Organizer.DisplayName Then
                 Eigentümer = Owr
                 Exit For
             End If
 
         Next
+        If Eigentümer Is Nothing Then Exit Sub
 
         neuerTermin.Owner = Eigentümer
         neuerTermin.Subject = CalendarEvent.Summary
@@ -387,9 +401,11 @@ Public Class GoogleSynchon
         If Not CalendarEvent.Recurrence Is Nothing Then
             If CalendarEvent.Recurrence.Count > 0 Then
                 Dim _appointmentRecurrence As New AppointmentRecurrence()
+                ' The list may also hold EXDATE or RDATE lines; the rule is the RRULE line.
+                For Each Regel As String In CalendarEvent.Recurrence
+                    If Regel.StartsWith("RRULE:") Then _appointmentRecurrence = RRule_entschluesseln(Regel)
+                Next
                 _appointmentRecurrence.OccurrenceStartTime = neuerTermin.StartDateTime
-
-                _appointmentRecurrence = RRule_entschluesseln(CalendarEvent.Recurrence(0).ToString)
                 neuerTermin.Recurrence = _appointmentRecurrence
 
             End If
@@ -425,27 +441,31 @@ Public Class GoogleSynchon
                 Case "INTERVAL"
                     _AppointmentrecurrenceNew.PatternInterval = ppp(ro, 1)
                 Case "BYDAY"
+                    ' A list of days ("MO,WE"), each maybe with its place in the month ("2TU", "-1FR").
                     Dim DaysOfWee As RecurrencePatternDaysOfWeek = 0
-                    If ppp(ro, 1) = "SU" Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Sunday)
-                    If ppp(ro, 1) = "MO" Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Monday)
-                    If ppp(ro, 1) = "TU" Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Tuesday)
-                    If ppp(ro, 1) = "WE" Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Wednesday)
-                    If ppp(ro, 1) = "TH" Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Thursday)
-                    If ppp(ro, 1) = "FR" Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Friday)
-                    If ppp(ro, 1) = "SA" Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Saturday)
+                    If ppp(ro, 1).Contains("SU") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Sunday)
+                    If ppp(ro, 1).Contains("MO") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Monday)
+                    If ppp(ro, 1).Contains("TU") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Tuesday)
+                    If ppp(ro, 1).Contains("WE") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Wednesday)
+                    If ppp(ro, 1).Contains("TH") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Thursday)
+                    If ppp(ro, 1).Contains("FR") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Friday)
+                    If ppp(ro, 1).Contains("SA") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Saturday)
                     _AppointmentrecurrenceNew.PatternDaysOfWeek = DaysOfWee
+                    Dim Stelle As Integer = Array.IndexOf({1, 2, 3, 4, -1, 5}, CInt(Val(ppp(ro, 1))))
+                    If Stelle >= 0 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = {RecurrencePatternOccurrenceOfDayInMonth.First, RecurrencePatternOccurrenceOfDayInMonth.Second,
+                        RecurrencePatternOccurrenceOfDayInMonth.Third, RecurrencePatternOccurrenceOfDayInMonth.Fourth, RecurrencePatternOccurrenceOfDayInMonth.Last, RecurrencePatternOccurrenceOfDayInMonth.FifthOrLast}(Stelle)
                 Case "BYMONTHDAY"
                     _AppointmentrecurrenceNew.PatternDayOfMonth = ppp(ro, 1)
                 Case "BYMONTH"
                     _AppointmentrecurrenceNew.PatternMonthOfYear = ppp(ro, 1)
                 Case "BYSETPOS"
-                    ' The string value is compared numerically. 1 to 4 map to First to Fourth, 0
+                    ' The string value is compared numerically. 1 to 4 map to First to Fourth, -1
                     ' maps to Last and 5 to FifthOrLast; other values leave the default.
                     If ppp(ro, 1) = 1 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.First
                     If ppp(ro, 1) = 2 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Second
                     If ppp(ro, 1) = 3 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Third
                     If ppp(ro, 1) = 4 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Fourth
-                    If ppp(ro, 1) = 0 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Last
+                    If ppp(ro, 1) = -1 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Last
                     If ppp(ro, 1) = 5 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.FifthOrLast
                 Case "COUNT"
                     _AppointmentrecurrenceNew.RangeMaxOccurrences = ppp(ro, 1)

@@ -161,10 +161,14 @@ Namespace Google.Apis.Calendar.v3
             Inherits CalendarBaseServiceRequest(Of Events)
             <RequestParameter("calendarId", RequestParameterType.Path)>
             Public ReadOnly Property CalendarId As String
+            ''' <summary>Which page of the list to get: the previous page's NextPageToken.</summary>
+            <RequestParameter("pageToken", RequestParameterType.Query)>
+            Public Property PageToken As String
             Public Sub New(service As IClientService, calendarId As String)
                 MyBase.New(service, "GET", "calendars/{calendarId}/events", Nothing)
                 Me.CalendarId = calendarId
                 PfadParameter("calendarId")
+                RequestParameters.Add("pageToken", New Parameter With {.Name = "pageToken", .IsRequired = False, .ParameterType = "query"})
             End Sub
         End Class
 

@@ -21,6 +21,7 @@ Namespace Google.Apis.Calendar.v3.Data
 
     Public Class Events
         <JsonProperty("items")> Public Property Items As IList(Of [Event])
+        <JsonProperty("nextPageToken")> Public Property NextPageToken As String
     End Class
 
     Public Class [Event]

@@ -14,6 +14,8 @@ Public Class GoogleServer
     Private ReadOnly datei As String
     ''' <summary>The store: {"calendars":[{"id","summary","location","timeZone","events":[...]}]}.</summary>
     Public ReadOnly Property Ablage As JObject
+    ''' <summary>Events per page of an events list, as Google's default.</summary>
+    Public Property Seitengroesse As Integer = 250
 
     Public Sub New(port As Integer, Optional datei As String = Nothing)
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
@@ -66,7 +68,7 @@ Public Class GoogleServer
         Dim antwort As JToken
         SyncLock Ablage
             Try
-                antwort = Bearbeiten(anfrage.HttpMethod, pfad, koerper, status)
+                antwort = Bearbeiten(anfrage.HttpMethod, pfad, koerper, status, anfrage.QueryString("pageToken"))
             Catch ex As Exception
                 status = 400
                 antwort = Nothing
@@ -85,7 +87,7 @@ Public Class GoogleServer
         kontext.Response.Close()
     End Sub
 
-    Private Function Bearbeiten(methode As String, pfad As String, koerper As JObject, ByRef status As Integer) As JToken
+    Private Function Bearbeiten(methode As String, pfad As String, koerper As JObject, ByRef status As Integer, seite As String) As JToken
         Const basis As String = "/calendar/v3/"
         status = 404
         If Not pfad.StartsWith(basis) Then Return Nothing
@@ -109,7 +111,11 @@ Public Class GoogleServer
         If kal Is Nothing Then status = 404 : Return Nothing
         Dim termine = CType(kal("events"), JArray)
         If teile.Length = 3 AndAlso methode = "GET" Then
-            Return New JObject(New JProperty("kind", "calendar#events"), New JProperty("summary", kal("summary")), New JProperty("items", termine))
+            ' A page of the events; the token of the next page is where it starts.
+            Dim ab = If(seite Is Nothing, 0, CInt(seite))
+            Dim liste = New JObject(New JProperty("kind", "calendar#events"), New JProperty("summary", kal("summary")), New JProperty("items", New JArray(termine.Skip(ab).Take(Seitengroesse))))
+            If ab + Seitengroesse < termine.Count Then liste("nextPageToken") = CStr(ab + Seitengroesse)
+            Return liste
         End If
         If teile.Length = 3 AndAlso methode = "POST" Then
             Dim neu = Vervollstaendigen(koerper, Guid.NewGuid().ToString("N"), kal, Nothing)

@@ -194,6 +194,41 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
+    Public Sub G6_Einlesen_FremderOrganisatorUndRegelNachAusnahme()
+        Verbunden()
+        ' An invitation from another user sits first in the calendar.
+        Dim fremd = JObject.Parse("{""id"":""f1"",""iCalUID"":""fremd-1"",""summary"":""Einladung"",""start"":{""dateTime"":""2027-01-05T10:00:00Z""},""end"":{""dateTime"":""2027-01-05T11:00:00Z""}," &
+                                  """organizer"":{""displayName"":""Carla Fremd""},""reminders"":{""useDefault"":true}}")
+        CType(server.Ablage("calendars")(0)("events"), JArray).Add(fremd)
+        Einstellen("{""iCalUID"":""handy-3"",""summary"":""Sport"",""start"":{""dateTime"":""2027-01-04T17:00:00Z""},""end"":{""dateTime"":""2027-01-04T18:00:00Z""}," &
+                   """recurrence"":[""EXDATE;TZID=Europe/Berlin:20270111T180000"",""RRULE:FREQ=WEEKLY;BYDAY=MO""]}")
+        sync.GoogleEinlesen()
+        Dim sport = kalender.Appointments.Cast(Of Appointment).Single()
+        Assert.Equal("handy-3", sport.Tag.ID)
+        Assert.Equal(RecurrencePatternFrequency.Weekly, sport.Recurrence.PatternFrequency)
+        Assert.Equal(RecurrencePatternDaysOfWeek.Monday, sport.Recurrence.PatternDaysOfWeek)
+        Assert.Equal(sport.StartDateTime, sport.Recurrence.OccurrenceStartTime)
+    End Sub
+
+    ' Google hands out an events list a page at a time.
+    <Fact>
+    Public Sub G4_G6_Ereignisse_auf_spaeteren_Seiten()
+        server.Seitengroesse = 1
+        Dim a = Termin("T-10", #12/21/2026 10:00#, #12/21/2026 11:00#)
+        Dim b = Termin("T-11", #12/22/2026 10:00#, #12/22/2026 11:00#)
+        Verbunden().Termin_Google(a)
+        sync.Termin_Google(b)
+        b.Subject = "Verschoben"
+        sync.Google_Termin_update(b)
+        Assert.Equal({"T-10", "T-11"}, Gespeichert().Select(Function(e) CStr(e("iCalUID"))))
+        Assert.Equal("Verschoben", CStr(Gespeichert()(1)("summary")))
+        Einstellen("{""iCalUID"":""handy-4"",""summary"":""Kino"",""start"":{""date"":""2027-01-08""},""end"":{""date"":""2027-01-09""}}")
+        sync.GoogleEinlesen()
+        Assert.Equal("handy-4", kalender.Appointments(2).Tag.ID)
+        Assert.Single(sync.GetBitmapsForAppointment(b))
+    End Sub
+
+    <Fact>
     Public Sub G7_Symbole_NachGoogleUndBeschreibung()
         Dim beides = Termin("A", #12/21/2026 10:00#, #12/21/2026 11:00#)
         beides.Description = "Notiz"
@@ -213,7 +248,9 @@ Public Class GoogleSynchonTests
     <Theory>
     <InlineData("RRULE:FREQ=DAILY;INTERVAL=3", RecurrencePatternFrequency.Daily, 3, 0, 0, 0, 0, 0)>
     <InlineData("RRULE:FREQ=WEEKLY;BYDAY=WE", RecurrencePatternFrequency.Weekly, 1, RecurrencePatternDaysOfWeek.Wednesday, 0, 0, 0, 0)>
-    <InlineData("RRULE:FREQ=MONTHLY;BYDAY=FR;BYSETPOS=0", RecurrencePatternFrequency.Monthly, 1, RecurrencePatternDaysOfWeek.Friday, 0, 0, RecurrencePatternOccurrenceOfDayInMonth.Last, 0)>
+    <InlineData("RRULE:FREQ=WEEKLY;BYDAY=MO,WE,FR", RecurrencePatternFrequency.Weekly, 1, RecurrencePatternDaysOfWeek.Monday Or RecurrencePatternDaysOfWeek.Wednesday Or RecurrencePatternDaysOfWeek.Friday, 0, 0, 0, 0)>
+    <InlineData("RRULE:FREQ=MONTHLY;BYDAY=2TU", RecurrencePatternFrequency.Monthly, 1, RecurrencePatternDaysOfWeek.Tuesday, 0, 0, RecurrencePatternOccurrenceOfDayInMonth.Second, 0)>
+    <InlineData("RRULE:FREQ=MONTHLY;BYDAY=FR;BYSETPOS=-1", RecurrencePatternFrequency.Monthly, 1, RecurrencePatternDaysOfWeek.Friday, 0, 0, RecurrencePatternOccurrenceOfDayInMonth.Last, 0)>
     <InlineData("RRULE:FREQ=MONTHLY;BYDAY=SU;BYSETPOS=5", RecurrencePatternFrequency.Monthly, 1, RecurrencePatternDaysOfWeek.Sunday, 0, 0, RecurrencePatternOccurrenceOfDayInMonth.FifthOrLast, 0)>
     <InlineData("RRULE:FREQ=YEARLY;BYMONTH=3;BYMONTHDAY=14;COUNT=5", RecurrencePatternFrequency.Yearly, 1, 0, 14, 3, 0, 5)>
     Public Sub RRuleEntschluesseln_Tabelle(regel As String, frequenz As RecurrencePatternFrequency, intervall As Integer, tage As RecurrencePatternDaysOfWeek,
