@@ -116,7 +116,8 @@ Public Class Import
     Private Sub UltraButtonStart_Click(sender As Object, e As EventArgs) Handles UltraButtonStart.Click
 
         ' A calendar must have been picked first; oCalendar stays Nothing until PickFolder returns
-        ' a folder.
+        ' a folder, and until then the button does nothing.
+        If oCalendar Is Nothing Then Exit Sub
         olCalendarItems = oCalendar.Items
 
         For Each oTermin In olCalendarItems
@@ -140,9 +141,9 @@ Public Class Import
             curRecurrence = New AppointmentRecurrence
             Dim recu As NetOffice.OutlookApi.RecurrencePattern
 
-            recu = oTermin.GetRecurrencePattern()
-
             If oTermin.IsRecurring = True Then
+                ' Asked only here: GetRecurrencePattern makes a single appointment recurring.
+                recu = oTermin.GetRecurrencePattern()
 
                 ' Only the time of day is kept; the date part of Start is carried by
                 ' RangeStartDate.
@@ -155,11 +156,13 @@ Public Class Import
                 curRecurrence.PatternDayOfMonth = recu.DayOfMonth
                 curRecurrence.PatternMonthOfYear = recu.MonthOfYear
                 curRecurrence.PatternDaysOfWeek = recu.DayOfWeekMask
-                If recu.RecurrenceType = NetOffice.OutlookApi.Enums.OlRecurrenceType.olRecursYearly Then
+                If recu.RecurrenceType = NetOffice.OutlookApi.Enums.OlRecurrenceType.olRecursYearly Or recu.RecurrenceType = NetOffice.OutlookApi.Enums.OlRecurrenceType.olRecursYearNth Then
                     curRecurrence.PatternFrequency = Infragistics.Win.UltraWinSchedule.RecurrencePatternFrequency.Yearly
+                ElseIf recu.RecurrenceType = NetOffice.OutlookApi.Enums.OlRecurrenceType.olRecursMonthNth Then
+                    curRecurrence.PatternFrequency = Infragistics.Win.UltraWinSchedule.RecurrencePatternFrequency.Monthly
                 Else
-                    ' Only yearly is mapped explicitly; every other Outlook recurrence type is
-                    ' passed on by its numeric value.
+                    ' Yearly and the nth-weekday types are mapped explicitly; daily, weekly and
+                    ' monthly are passed on by their numeric value, which is the same.
                     curRecurrence.PatternFrequency = recu.RecurrenceType
                 End If
 
@@ -267,7 +270,7 @@ Public Class Import
         Application.DoEvents()
 
 
-        UltraButtonRiRstart.Enabled = True
+        UltraButtonRiRstart.Enabled = altRiR_Datei IsNot Nothing
 
         Labelwo.Text = "Bereit zum Importieren der Daten"
         Application.DoEvents()

@@ -66,8 +66,10 @@ Namespace NetOffice.OutlookApi
         Public Property IsRecurring As Boolean
         Friend ReadOnly Muster As New RecurrencePattern()
 
-        ''' <summary>The pattern as Outlook gives it: start date and duration default to the appointment's own.</summary>
+        ''' <summary>The pattern as Outlook gives it: start date and duration default to the appointment's own, and the
+        ''' appointment is recurring from then on.</summary>
         Public Function GetRecurrencePattern() As RecurrencePattern
+            IsRecurring = True
             If Muster.PatternStartDate = Nothing Then Muster.PatternStartDate = Start.Date
             If Muster.Duration = 0 Then Muster.Duration = CInt([End].Subtract(Start).TotalMinutes)
             Return Muster

@@ -128,12 +128,14 @@ ReminderMinutesBeforeStart=15"
         Assert.Null(zahnarzt.Recurrence)
     End Sub
 
-    ' Yearly is mapped by name, the other types by number; no end date keeps NoLimit, an end date gives
+    ' Yearly and the nth-weekday types are mapped by name, the other types by number; no end date keeps NoLimit, an end date gives
     ' LimitByDate; a positive occurrence count is copied and leaves the range limit alone; Duration is minutes.
     <Theory>
     <InlineData("olRecursYearly", "NoEndDate=True", 0, RecurrencePatternFrequency.Yearly, RecurrenceRangeLimit.NoLimit)>
     <InlineData("olRecursDaily", "NoEndDate=True", 10, RecurrencePatternFrequency.Daily, RecurrenceRangeLimit.NoLimit)>
     <InlineData("olRecursMonthly", "NoEndDate=False", 0, RecurrencePatternFrequency.Monthly, RecurrenceRangeLimit.LimitByDate)>
+    <InlineData("olRecursMonthNth", "NoEndDate=True", 0, RecurrencePatternFrequency.Monthly, RecurrenceRangeLimit.NoLimit)>
+    <InlineData("olRecursYearNth", "NoEndDate=True", 0, RecurrencePatternFrequency.Yearly, RecurrenceRangeLimit.NoLimit)>
     Public Sub OutlookWiederholung(typ As String, ende As String, vorkommen As Integer,
                                    frequenz As RecurrencePatternFrequency, grenze As RecurrenceRangeLimit)
         AusOutlook("Name=Kalender
@@ -160,6 +162,16 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
         Assert.Equal(If(grenze = RecurrenceRangeLimit.LimitByDate, #12/31/2027#, Nothing), r.RangeEndDate)
         Assert.Equal(vorkommen, r.RangeMaxOccurrences)
         Assert.Equal(TimeSpan.FromMinutes(45), r.OccurrenceDuration)
+    End Sub
+
+    <Fact>
+    Public Sub I1_Start_ohne_Kalenderordner_tut_nichts()
+        Using f = Oeffnen()
+            f.UltraButtonOutlook.PerformClick()
+            Assert.Empty(Meldungen(Sub() f.UltraButtonStart.PerformClick()))
+            Assert.True(f.Visible)
+        End Using
+        Assert.Equal(0, kalender.Appointments.Count)
     End Sub
 
     ' ---------- I2: from an older version ----------
@@ -213,13 +225,14 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
         File.WriteAllText(Export, ExportXml)
     End Sub
 
-    ''' <summary>Answers the file dialog that the action opens with the given file.</summary>
+    ''' <summary>Answers the file dialog that the action opens with the given file, or cancels it for Nothing.</summary>
     Private Shared Sub DateiWaehlen(dialog As FileDialog, datei As String, aktion As Action)
         Dim feld = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
         Dim uhr As New Timer With {.Interval = 100}
         AddHandler uhr.Tick,
             Sub()
                 If Not DirectCast(feld("form"), Form).Visible Then Return
+                If datei Is Nothing Then DirectCast(feld("cancelButton"), Button).PerformClick() : Return
                 DirectCast(feld("fileNameComboBox"), ComboBox).Text = Path.GetFileName(datei)
                 DirectCast(feld("openSaveButton"), Button).PerformClick()
             End Sub
@@ -308,6 +321,16 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
         End Using
         Assert.Empty(ereignisse)
         Assert.Equal("0", Sql("neu.mdb", "SELECT COUNT(*) FROM Kategorie;"))
+    End Sub
+
+    <Fact>
+    Public Sub I2_Dateiauswahl_abgebrochen_gibt_Start_nicht_frei()
+        Vorbereiten()
+        Using f = Oeffnen()
+            Meldungen(Sub() f.UltraButtonRiR.PerformClick(), DialogResult.Yes)
+            DateiWaehlen(f.OpenFileDialogRiR, Nothing, Sub() f.Ultraalterir.PerformClick())
+            Assert.False(f.UltraButtonRiRstart.Enabled)
+        End Using
     End Sub
 
     <Fact>
