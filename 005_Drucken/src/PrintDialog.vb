@@ -1123,6 +1123,7 @@ Public Class PrintDialog
         If Not isInitializing Then
             printerSettings.PrinterName = CType(Drucker1.Value, String)
             Papierschacht_aktu()
+            Papierformat_aktu()
         End If
     End Sub
 
@@ -1232,6 +1233,12 @@ Public Class PrintDialog
                 e.Graphics.DrawString("Datum, Unterschrift Probenehmer:_______________________________________________", arialFontK, Brushes.Black, 130, 1075)
                 e.Graphics.DrawString("Arbeitsstunden gesamt (ohne Pause):___________ Stunden", arialFontK, Brushes.Black, 130, 1100)
 
+                arialFontUnderline.Dispose()
+                arialFont.Dispose()
+                arialFontK.Dispose()
+                Überschrift.Dispose()
+                arialTextFont.Dispose()
+                p.Dispose()
             End If
         End If
     End Sub

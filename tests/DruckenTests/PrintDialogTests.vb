@@ -171,6 +171,16 @@ Public Class PrintDialogTests
         Assert.Contains("09:00 Probenahme", TexteAus(a.Seiten))
     End Sub
 
+    ' The second printer of pdf-drucker.sh, a label printer, has other paper sizes.
+    <Fact>
+    Public Sub D4_Druckerwechsel_FuelltPapierformateNeu()
+        Dim f = Öffnen()
+        f.Drucker1.SelectedText = "Etiketten"
+        Assert.Equal(f.printerSettings.PaperSizes.Cast(Of PaperSize).Select(Function(p) p.PaperName), f.trePaperType.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+        f.trePaperType.SelectedIndex = f.trePaperType.Items.Count - 1
+        Assert.Equal(f.trePaperType.Text, f.UltraSchedulePrintDocument1.DefaultPageSettings.PaperSize.PaperName)
+    End Sub
+
     <Fact>
     Public Sub D5_Kundenstil_EinMitarbeiterMitZeilenDesFilters()
         Dim f = Öffnen(Kunde)
