@@ -451,9 +451,8 @@ Public Class GoogleSynchon
                     If ppp(ro, 1).Contains("FR") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Friday)
                     If ppp(ro, 1).Contains("SA") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Saturday)
                     _AppointmentrecurrenceNew.PatternDaysOfWeek = DaysOfWee
-                    Dim Stelle As Integer = Array.IndexOf({1, 2, 3, 4, -1, 5}, CInt(Val(ppp(ro, 1))))
-                    If Stelle >= 0 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = {RecurrencePatternOccurrenceOfDayInMonth.First, RecurrencePatternOccurrenceOfDayInMonth.Second,
-                        RecurrencePatternOccurrenceOfDayInMonth.Third, RecurrencePatternOccurrenceOfDayInMonth.Fourth, RecurrencePatternOccurrenceOfDayInMonth.Last, RecurrencePatternOccurrenceOfDayInMonth.FifthOrLast}(Stelle)
+                    ' The place is read as BYSETPOS reads it.
+                    If Val(ppp(ro, 1)) <> 0 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RRule_entschluesseln("RRULE:BYSETPOS=" & Val(ppp(ro, 1))).PatternOccurrenceOfDayInMonth
                 Case "BYMONTHDAY"
                     _AppointmentrecurrenceNew.PatternDayOfMonth = ppp(ro, 1)
                 Case "BYMONTH"
