@@ -32,10 +32,8 @@ Public Class Konvertierer
     ''' Knopf für die neue Datenbank
     ''' </summary>
     Private Sub ButtonneueD_Click(sender As Object, e As EventArgs) Handles ButtonneueD.Click
-        Dim O As New OpenFileDialog
-        O = OpenFileDialogNeu
-        O.ShowDialog()
-        LabelNeu.Text = O.FileName
+        OpenFileDialogNeu.ShowDialog()
+        LabelNeu.Text = OpenFileDialogNeu.FileName
         LabelInfo.Text = ""
     End Sub
 
@@ -43,10 +41,8 @@ Public Class Konvertierer
     ''' Knopf für die alte Datenbank
     ''' </summary>
     Private Sub ButtonalteD_Click(sender As Object, e As EventArgs) Handles ButtonalteD.Click
-        Dim O As New OpenFileDialog
-        O = OpenFileDialogalt
-        O.ShowDialog()
-        Labelalt.Text = O.FileName
+        OpenFileDialogalt.ShowDialog()
+        Labelalt.Text = OpenFileDialogalt.FileName
         LabelInfo.Text = ""
     End Sub
 
@@ -141,15 +137,15 @@ Public Class Konvertierer
         'Einstellungen
         EinstellungenTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         EinstellungenTableNeu.Fill(Me.TerminplanerDataSetNeu.Einstellungen)
-        For Each set0 As TerminplanerDataSetNeu.EinstellungenRow In Me.TerminplanerDataSetNeu.Einstellungen.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.EinstellungenRow In Me.TerminplanerDataSetNeu.Einstellungen.Rows
+            zeile.Delete()
         Next
         EinstellungenTableNeu.Update(Me.TerminplanerDataSetNeu.Einstellungen)
         newEinstellungen = Me.TerminplanerDataSetNeu.Einstellungen.NewRow
-        Dim Set9 As TerminplanerDataSet.EinstellungenRow = Me.TerminplanerDataSet.Einstellungen.Rows.Item(0)
-        Intervall = Set9.intervall
-        EStart = Set9.start
-        EStunden = Set9.stunden
+        Dim alteEinstellungen As TerminplanerDataSet.EinstellungenRow = Me.TerminplanerDataSet.Einstellungen.Rows.Item(0)
+        Intervall = alteEinstellungen.intervall
+        EStart = alteEinstellungen.start
+        EStunden = alteEinstellungen.stunden
         Dim _Einstellungen As EinstellungenInfo = ByteArrayToObject(EinstellungenBindingSource.Item(0)("alledaten"))
         _Benutzer = _Einstellungen.Benutzer
         _Passwort = _Einstellungen.Passwort
@@ -171,10 +167,9 @@ Public Class Konvertierer
         weekday.Add(Worktage.Substring(3, 1))
         weekday.Add(Worktage.Substring(4, 1))
         weekday.Add(Worktage.Substring(5, 1))
-        Dim Laendercode As ArrayList = weekday
         Dim _UserWochenTage As Integer = 0
-        For c As Integer = 0 To Laendercode.Count - 1
-            If Laendercode.Item(c) = 1 Then
+        For c As Integer = 0 To weekday.Count - 1
+            If weekday.Item(c) = 1 Then
                 _UserWochenTage = _UserWochenTage Or (1 << c)
             End If
         Next
@@ -193,69 +188,69 @@ Public Class Konvertierer
         'Adressen
         AdressenTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         AdressenTableNeu.Fill(Me.TerminplanerDataSetNeu.Adressen)
-        For Each set0 As TerminplanerDataSetNeu.AdressenRow In Me.TerminplanerDataSetNeu.Adressen.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.AdressenRow In Me.TerminplanerDataSetNeu.Adressen.Rows
+            zeile.Delete()
         Next
         AdressenTableNeu.Update(Me.TerminplanerDataSetNeu.Adressen)
         _DatenbankZahl = Me.TerminplanerDataSet.Adressen.Rows.Count
-        For Each set0 As DataRow In Me.TerminplanerDataSet.Adressen.Rows
+        For Each zeile As DataRow In Me.TerminplanerDataSet.Adressen.Rows
             Lade("Lade " & _DatenbankZahl & " Adressen....")
             Application.DoEvents()
 
             _NeueAdressen = Me.TerminplanerDataSetNeu.Adressen.NewRow
-            If FieldValue(set0, "Bemerkung") Then
-                _NeueAdressen.Bemerkung = set0("Bemerkung")
+            If FieldValue(zeile, "Bemerkung") Then
+                _NeueAdressen.Bemerkung = zeile("Bemerkung")
             End If
-            If FieldValue(set0, "Anrede") Then
-                _NeueAdressen.Anrede = set0("Anrede")
+            If FieldValue(zeile, "Anrede") Then
+                _NeueAdressen.Anrede = zeile("Anrede")
             End If
-            If FieldValue(set0, "Firma") Then
-                _NeueAdressen.Firma = set0("Firma")
+            If FieldValue(zeile, "Firma") Then
+                _NeueAdressen.Firma = zeile("Firma")
             End If
-            If FieldValue(set0, "Vorname") Then
-                _NeueAdressen.Vorname = set0("Vorname")
+            If FieldValue(zeile, "Vorname") Then
+                _NeueAdressen.Vorname = zeile("Vorname")
             End If
-            If FieldValue(set0, "Nachname") Then
-                _NeueAdressen.Nachname = set0("Nachname")
+            If FieldValue(zeile, "Nachname") Then
+                _NeueAdressen.Nachname = zeile("Nachname")
             End If
-            If FieldValue(set0, "Strasse") Then
-                _NeueAdressen.Strasse = set0("Strasse")
+            If FieldValue(zeile, "Strasse") Then
+                _NeueAdressen.Strasse = zeile("Strasse")
             End If
-            If FieldValue(set0, "PLZOrt") Then
-                _NeueAdressen.PLZOrt = set0("PLZOrt")
+            If FieldValue(zeile, "PLZOrt") Then
+                _NeueAdressen.PLZOrt = zeile("PLZOrt")
             End If
-            If FieldValue(set0, "Ort") Then
-                _NeueAdressen.Ort = set0("Ort")
+            If FieldValue(zeile, "Ort") Then
+                _NeueAdressen.Ort = zeile("Ort")
             End If
-            If FieldValue(set0, "TelefonZentrale") Then
-                _NeueAdressen.TelefonZentrale = set0("TelefonZentrale")
+            If FieldValue(zeile, "TelefonZentrale") Then
+                _NeueAdressen.TelefonZentrale = zeile("TelefonZentrale")
             End If
-            If FieldValue(set0, "TelefonDurchwahl") Then
-                _NeueAdressen.TelefonDurchwahl = set0("TelefonDurchwahl")
+            If FieldValue(zeile, "TelefonDurchwahl") Then
+                _NeueAdressen.TelefonDurchwahl = zeile("TelefonDurchwahl")
             End If
-            If FieldValue(set0, "Mobil") Then
-                _NeueAdressen.Mobil = set0("Mobil")
+            If FieldValue(zeile, "Mobil") Then
+                _NeueAdressen.Mobil = zeile("Mobil")
             End If
-            If FieldValue(set0, "Kontonummer") Then
-                _NeueAdressen.Kontonummer = set0("Kontonummer")
+            If FieldValue(zeile, "Kontonummer") Then
+                _NeueAdressen.Kontonummer = zeile("Kontonummer")
             End If
-            If FieldValue(set0, "Bank") Then
-                _NeueAdressen.Bank = set0("Bank")
+            If FieldValue(zeile, "Bank") Then
+                _NeueAdressen.Bank = zeile("Bank")
             End If
-            If FieldValue(set0, "EMail") Then
-                _NeueAdressen.EMail = set0("EMail")
+            If FieldValue(zeile, "EMail") Then
+                _NeueAdressen.EMail = zeile("EMail")
             End If
-            If FieldValue(set0, "Anlagedatum") Then
-                _NeueAdressen.Anlagedatum = set0("Anlagedatum")
+            If FieldValue(zeile, "Anlagedatum") Then
+                _NeueAdressen.Anlagedatum = zeile("Anlagedatum")
             End If
-            If FieldValue(set0, "WWWAdresse") Then
-                _NeueAdressen.WWWAdresse = set0("WWWAdresse")
+            If FieldValue(zeile, "WWWAdresse") Then
+                _NeueAdressen.WWWAdresse = zeile("WWWAdresse")
             End If
-            If FieldValue(set0, "Rubrik") Then
-                _NeueAdressen.Rubrik = set0("Rubrik")
+            If FieldValue(zeile, "Rubrik") Then
+                _NeueAdressen.Rubrik = zeile("Rubrik")
             End If
-            If FieldValue(set0, "KDNR") Then
-                _NeueAdressen.KDNR = set0("KDNR")
+            If FieldValue(zeile, "KDNR") Then
+                _NeueAdressen.KDNR = zeile("KDNR")
             Else
                 _NeueAdressen.KDNR = "0"
             End If
@@ -272,8 +267,8 @@ Public Class Konvertierer
         'Aufgaben
         AufgabenTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         AufgabenTableNeu.Fill(Me.TerminplanerDataSetNeu.Aufgaben)
-        For Each set0 As TerminplanerDataSetNeu.AufgabenRow In Me.TerminplanerDataSetNeu.Aufgaben.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.AufgabenRow In Me.TerminplanerDataSetNeu.Aufgaben.Rows
+            zeile.Delete()
         Next
         AufgabenTableNeu.Update(Me.TerminplanerDataSetNeu.Aufgaben)
 
@@ -308,8 +303,8 @@ Public Class Konvertierer
 
         PersonenTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         PersonenTableNeu.Fill(Me.TerminplanerDataSetNeu.Personen)
-        For Each set0 As TerminplanerDataSetNeu.PersonenRow In Me.TerminplanerDataSetNeu.Personen.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.PersonenRow In Me.TerminplanerDataSetNeu.Personen.Rows
+            zeile.Delete()
         Next
 
         PersonenTableNeu.Update(Me.TerminplanerDataSetNeu.Personen)
@@ -338,13 +333,13 @@ Public Class Konvertierer
         'Kategorien
         KategorieTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         KategorieTableNeu.Fill(Me.TerminplanerDataSetNeu.Kategorie)
-        For Each set0 As TerminplanerDataSetNeu.KategorieRow In Me.TerminplanerDataSetNeu.Kategorie.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.KategorieRow In Me.TerminplanerDataSetNeu.Kategorie.Rows
+            zeile.Delete()
         Next
         KategorieTableNeu.Update(Me.TerminplanerDataSetNeu.Kategorie)
-        For Each set0 As TerminplanerDataSet.KategorieRow In Me.TerminplanerDataSet.Kategorie.Rows
+        For Each zeile As TerminplanerDataSet.KategorieRow In Me.TerminplanerDataSet.Kategorie.Rows
             _kategorieNeu = Me.TerminplanerDataSetNeu.Kategorie.NewRow
-            _kategorieNeu.Kategorie = set0.Kategorie
+            _kategorieNeu.Kategorie = zeile.Kategorie
             Me.TerminplanerDataSetNeu.Kategorie.Rows.Add(_kategorieNeu)
         Next
         KategorieTableNeu.Update(Me.TerminplanerDataSetNeu.Kategorie)
@@ -357,14 +352,14 @@ Public Class Konvertierer
         'gebucht als
         GebuchtalsTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         GebuchtalsTableNeu.Fill(Me.TerminplanerDataSetNeu.Gebuchtals)
-        For Each set0 As TerminplanerDataSetNeu.GebuchtalsRow In Me.TerminplanerDataSetNeu.Gebuchtals.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.GebuchtalsRow In Me.TerminplanerDataSetNeu.Gebuchtals.Rows
+            zeile.Delete()
         Next
         GebuchtalsTableNeu.Update(Me.TerminplanerDataSetNeu.Gebuchtals)
-        For Each set0 As TerminplanerDataSet.GebuchtalsRow In Me.TerminplanerDataSet.Gebuchtals.Rows
+        For Each zeile As TerminplanerDataSet.GebuchtalsRow In Me.TerminplanerDataSet.Gebuchtals.Rows
             _gebuchtalsNeu = Me.TerminplanerDataSetNeu.Gebuchtals.NewRow
-            _gebuchtalsNeu.gebucht = set0.gebucht
-            _gebuchtalsNeu.farbe = set0.farbe
+            _gebuchtalsNeu.gebucht = zeile.gebucht
+            _gebuchtalsNeu.farbe = zeile.farbe
             Me.TerminplanerDataSetNeu.Gebuchtals.Rows.Add(_gebuchtalsNeu)
         Next
         GebuchtalsTableNeu.Update(Me.TerminplanerDataSetNeu.Gebuchtals)
@@ -375,15 +370,15 @@ Public Class Konvertierer
         Dim _TerminartenNeu As TerminplanerDataSetNeu.TerminartenRow
         TerminartenTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         TerminartenTableNeu.Fill(Me.TerminplanerDataSetNeu.Terminarten)
-        For Each set0 As TerminplanerDataSetNeu.TerminartenRow In Me.TerminplanerDataSetNeu.Terminarten.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.TerminartenRow In Me.TerminplanerDataSetNeu.Terminarten.Rows
+            zeile.Delete()
         Next
         TerminartenTableNeu.Update(Me.TerminplanerDataSetNeu.Terminarten)
-        For Each set0 As TerminplanerDataSet.TerminartenRow In Me.TerminplanerDataSet.Terminarten.Rows
+        For Each zeile As TerminplanerDataSet.TerminartenRow In Me.TerminplanerDataSet.Terminarten.Rows
             _TerminartenNeu = Me.TerminplanerDataSetNeu.Terminarten.NewRow
-            _TerminartenNeu.Art = set0.Art
-            _TerminartenNeu.Color = set0.Color
-            _TerminartenNeu.Dauer = set0.Dauer
+            _TerminartenNeu.Art = zeile.Art
+            _TerminartenNeu.Color = zeile.Color
+            _TerminartenNeu.Dauer = zeile.Dauer
             Me.TerminplanerDataSetNeu.Terminarten.Rows.Add(_TerminartenNeu)
         Next
         TerminartenTableNeu.Update(Me.TerminplanerDataSetNeu.Terminarten)
@@ -395,16 +390,16 @@ Public Class Konvertierer
 
         FeiertageTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         FeiertageTableNeu.Fill(Me.TerminplanerDataSetNeu.Feiertage)
-        For Each set0 As TerminplanerDataSetNeu.FeiertageRow In Me.TerminplanerDataSetNeu.Feiertage.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.FeiertageRow In Me.TerminplanerDataSetNeu.Feiertage.Rows
+            zeile.Delete()
         Next
 
         FeiertageTableNeu.Update(Me.TerminplanerDataSetNeu.Feiertage)
         Feiertageeintragen()
-        For Each set0 As TerminplanerDataSet.FeiertageRow In Me.TerminplanerDataSet.Feiertage.Rows
+        For Each zeile As TerminplanerDataSet.FeiertageRow In Me.TerminplanerDataSet.Feiertage.Rows
             _NeueFeiertage = Me.TerminplanerDataSetNeu.Feiertage.NewRow
-            _NeueFeiertage.Datum = set0.Datum
-            _NeueFeiertage.Feiertag = set0.Was
+            _NeueFeiertage.Datum = zeile.Datum
+            _NeueFeiertage.Feiertag = zeile.Was
 
             Me.TerminplanerDataSetNeu.Feiertage.Rows.Add(_NeueFeiertage)
         Next
@@ -418,8 +413,8 @@ Public Class Konvertierer
         'Termine
         TermineTableNeu.Connection.ConnectionString = Provider & DatenbankNeu
         TermineTableNeu.Fill(Me.TerminplanerDataSetNeu.Termine)
-        For Each set0 As TerminplanerDataSetNeu.TermineRow In Me.TerminplanerDataSetNeu.Termine.Rows
-            set0.Delete()
+        For Each zeile As TerminplanerDataSetNeu.TermineRow In Me.TerminplanerDataSetNeu.Termine.Rows
+            zeile.Delete()
         Next
         TermineTableNeu.Update(Me.TerminplanerDataSetNeu.Termine)
         _TerminZahl = Me.TerminplanerDataSet.Termine.Rows.Count
@@ -487,37 +482,37 @@ Public Class Konvertierer
         NeuApp = e.Appointment
     End Sub
 
-    Public Function GetKategorie(Kati As String) As Integer
-        For Each Set0 As TerminplanerDataSetNeu.KategorieRow In Me.TerminplanerDataSetNeu.Kategorie.Rows
-            If Set0.Kategorie = Kati Then
-                Return Set0.ID
+    Public Function GetKategorie(Kategorie As String) As Integer
+        For Each zeile As TerminplanerDataSetNeu.KategorieRow In Me.TerminplanerDataSetNeu.Kategorie.Rows
+            If zeile.Kategorie = Kategorie Then
+                Return zeile.ID
             End If
         Next
         Return 0
     End Function
 
-    Public Function GetGebucht(Gebuch As String) As Integer
-        For Each Set0 As TerminplanerDataSetNeu.GebuchtalsRow In Me.TerminplanerDataSetNeu.Gebuchtals.Rows
-            If Set0.farbe = Gebuch Then
-                Return Set0.ID
+    Public Function GetGebucht(Farbe As String) As Integer
+        For Each zeile As TerminplanerDataSetNeu.GebuchtalsRow In Me.TerminplanerDataSetNeu.Gebuchtals.Rows
+            If zeile.farbe = Farbe Then
+                Return zeile.ID
             End If
         Next
         Return 0
     End Function
 
     Public Function GetArten(Art As String) As Integer
-        For Each Set0 As TerminplanerDataSetNeu.TerminartenRow In Me.TerminplanerDataSetNeu.Terminarten.Rows
-            If Set0.Art = Art Then
-                Return Set0.ID
+        For Each zeile As TerminplanerDataSetNeu.TerminartenRow In Me.TerminplanerDataSetNeu.Terminarten.Rows
+            If zeile.Art = Art Then
+                Return zeile.ID
             End If
         Next
         Return 0
     End Function
 
     Public Function GetPerson(Person As String) As Integer
-        For Each Set0 As TerminplanerDataSetNeu.PersonenRow In Me.TerminplanerDataSetNeu.Personen.Rows
-            If Set0.Person = Person Then
-                Return Set0.ID
+        For Each zeile As TerminplanerDataSetNeu.PersonenRow In Me.TerminplanerDataSetNeu.Personen.Rows
+            If zeile.Person = Person Then
+                Return zeile.ID
             End If
         Next
         Return 0
@@ -537,13 +532,13 @@ Public Class Konvertierer
             Me.TerminplanerDataSet.Feiertage.ReadXml(sPath & "\" & "Feiertage.xml")
         End If
         'Durchlaufen
-        For Each set9ini As TerminplanerDataSet.FeiertageRow In Me.TerminplanerDataSet.Feiertage.Rows
+        For Each feiertag As TerminplanerDataSet.FeiertageRow In Me.TerminplanerDataSet.Feiertage.Rows
             'An Tabelle übergeben
             Dim _pHoliday As Infragistics.Win.UltraWinSchedule.Holiday
-            _pHoliday = UltraCalendarInfo1.Holidays.Add(CDate(set9ini.Datum.ToShortDateString), set9ini.Was)
-            _pHoliday.Appearance.BackColor = Color.FromArgb(set9ini.Farbe)
-            _pHoliday.NumberOfDays = set9ini.Tage
-            _pHoliday.Name = set9ini.Was
+            _pHoliday = UltraCalendarInfo1.Holidays.Add(CDate(feiertag.Datum.ToShortDateString), feiertag.Was)
+            _pHoliday.Appearance.BackColor = Color.FromArgb(feiertag.Farbe)
+            _pHoliday.NumberOfDays = feiertag.Tage
+            _pHoliday.Name = feiertag.Was
         Next
     End Sub
 
@@ -626,8 +621,7 @@ Public Class Konvertierer
             Dim binForm As New BinaryFormatter
             memStream.Write(arrBytes, 0, arrBytes.Length)
             memStream.Seek(0, SeekOrigin.Begin)
-            Dim obj = binForm.Deserialize(memStream)
-            Return obj
+            Return binForm.Deserialize(memStream)
         End Using
     End Function
 
