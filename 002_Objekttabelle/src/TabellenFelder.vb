@@ -109,17 +109,17 @@ Public Class TabellenFelder
         Me.EinstellungenTableAdapter.Connection.ConnectionString = Provider & aktuelleDatenbank
         Me.EinstellungenTableAdapter.Fill(Me.TerminplanerDataSet.Einstellungen)
         Dim adocn As ADODB.Connection
-        Dim adocmd As ADODB.Recordset
+        Dim adors As ADODB.Recordset
         Dim adoDA As OleDbDataAdapter
         adocn = New ADODB.Connection
         adocn.Open(Provider & aktuelleDatenbank)
-        adocmd = New ADODB.Recordset
-        adocmd.Open("Select * from Objekte", adocn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+        adors = New ADODB.Recordset
+        adors.Open("Select * from Objekte", adocn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         adoDA = New OleDbDataAdapter
         ' This overload takes an ADO recordset and appends rows to any existing Objekte table, so
         ' callers clear it first when reloading.
-        adoDA.Fill(TerminplanerDataSet, adocmd, "Objekte")
-        adocmd = Nothing
+        adoDA.Fill(TerminplanerDataSet, adors, "Objekte")
+        adors = Nothing
         adocn.Close()
         'Tabellen mit Daten füllen
         Me.TabelleObjekte.DataSource = Me.TerminplanerDataSet.Tables.Item("Objekte")
@@ -160,15 +160,14 @@ Public Class TabellenFelder
     End Function
 
     ''' <summary>
-    ''' Returns ADO DataTypeEnum codes: 130 adWChar, 7 adDate, 11 adBoolean, 3 adInteger. An unknown
-    ''' name gives 0.
+    ''' Maps an entry of the FeldTyp value list to its ADO data type. An unknown name gives adEmpty.
     ''' </summary>
-    Private Function SetTyp(ByVal x As String) As String
-        Dim y As Integer = 0
-        If x = "Textfeld" Then y = 130
-        If x = "Datum" Then y = 7
-        If x = "Ja/Nein" Then y = 11
-        If x = "Zahlenfeld" Then y = 3
+    Private Function SetTyp(ByVal x As String) As ADODB.DataTypeEnum
+        Dim y As ADODB.DataTypeEnum = ADODB.DataTypeEnum.adEmpty
+        If x = "Textfeld" Then y = ADODB.DataTypeEnum.adWChar
+        If x = "Datum" Then y = ADODB.DataTypeEnum.adDate
+        If x = "Ja/Nein" Then y = ADODB.DataTypeEnum.adBoolean
+        If x = "Zahlenfeld" Then y = ADODB.DataTypeEnum.adInteger
         Return y
     End Function
 
@@ -209,33 +208,31 @@ Public Class TabellenFelder
                 ' Only rows with edit = True can be deleted. The confirmation defaults to No
                 ' (Button2).
                 If Me.FeldGrid.ActiveRow.Cells("edit").Value = True Then
-                    Dim UMB3 As New Infragistics.Win.UltraMessageBox.UltraMessageBoxInfo
-                    UMB3.Caption = "Löschen von Tabellenfelder"
-                    UMB3.Buttons = MessageBoxButtons.YesNo
-                    UMB3.Header = "ACHTUNG! Dies ist wichtig!!"
-                    UMB3.TextFormatted = " <span style='font-weight:bold;'> Wenn Sie dieses Feld löschen <br /> gehen alle darin enthaltenen Daten verloren! <br /> Wollen Sie dieses Feld wirklich löschen? </span>"
-                    UMB3.Icon = MessageBoxIcon.Question
-                    UMB3.ButtonAlignment = Infragistics.Win.HAlign.Center
-                    UMB3.DefaultButton = MessageBoxDefaultButton.Button2
-                    UMB3.Style = Infragistics.Win.UltraMessageBox.MessageBoxStyle.Vista
-                    UMB3.FooterAppearance.Image = My.Resources.Resources.ComAddInsDialog
-                    Dim fp As String = "Wenn Sie dieses Feld noch nicht benutzt haben, <br /> können Sie es ohne Bedenken löschen."
-                    UMB3.FooterFormatted = fp
-                    Dim temp3 As DialogResult = UltraMessageBoxManager1.ShowMessageBox(UMB3)
-                    If temp3 = Windows.Forms.DialogResult.Yes Then Feld_Löschen()
+                    Dim meldung As New Infragistics.Win.UltraMessageBox.UltraMessageBoxInfo
+                    meldung.Caption = "Löschen von Tabellenfelder"
+                    meldung.Buttons = MessageBoxButtons.YesNo
+                    meldung.Header = "ACHTUNG! Dies ist wichtig!!"
+                    meldung.TextFormatted = " <span style='font-weight:bold;'> Wenn Sie dieses Feld löschen <br /> gehen alle darin enthaltenen Daten verloren! <br /> Wollen Sie dieses Feld wirklich löschen? </span>"
+                    meldung.Icon = MessageBoxIcon.Question
+                    meldung.ButtonAlignment = Infragistics.Win.HAlign.Center
+                    meldung.DefaultButton = MessageBoxDefaultButton.Button2
+                    meldung.Style = Infragistics.Win.UltraMessageBox.MessageBoxStyle.Vista
+                    meldung.FooterAppearance.Image = My.Resources.Resources.ComAddInsDialog
+                    meldung.FooterFormatted = "Wenn Sie dieses Feld noch nicht benutzt haben, <br /> können Sie es ohne Bedenken löschen."
+                    If UltraMessageBoxManager1.ShowMessageBox(meldung) = Windows.Forms.DialogResult.Yes Then Feld_Löschen()
                 Else
-                    Dim UMB3 As New Infragistics.Win.UltraMessageBox.UltraMessageBoxInfo
-                    UMB3.Caption = "Löschen von Tabellenfelder"
-                    UMB3.Buttons = MessageBoxButtons.OK
-                    UMB3.Header = "ACHTUNG! Dies ist wichtig!!"
-                    UMB3.TextFormatted = " <span style='font-weight:bold;'> Dieses Feld kann nicht gelöscht werden, <br /> es ist für die Funktion der Software nötig! </span>"
-                    UMB3.Icon = MessageBoxIcon.Information
-                    UMB3.ButtonAlignment = Infragistics.Win.HAlign.Center
-                    UMB3.DefaultButton = MessageBoxDefaultButton.Button1
-                    UMB3.Style = Infragistics.Win.UltraMessageBox.MessageBoxStyle.Vista
-                    UMB3.FooterAppearance.Image = My.Resources.Resources.ComAddInsDialog
-                    UMB3.FooterFormatted = "<span>Sie können das Feld aber umbenennen!</span>"
-                    Dim temp3 As DialogResult = UltraMessageBoxManager1.ShowMessageBox(UMB3)
+                    Dim meldung As New Infragistics.Win.UltraMessageBox.UltraMessageBoxInfo
+                    meldung.Caption = "Löschen von Tabellenfelder"
+                    meldung.Buttons = MessageBoxButtons.OK
+                    meldung.Header = "ACHTUNG! Dies ist wichtig!!"
+                    meldung.TextFormatted = " <span style='font-weight:bold;'> Dieses Feld kann nicht gelöscht werden, <br /> es ist für die Funktion der Software nötig! </span>"
+                    meldung.Icon = MessageBoxIcon.Information
+                    meldung.ButtonAlignment = Infragistics.Win.HAlign.Center
+                    meldung.DefaultButton = MessageBoxDefaultButton.Button1
+                    meldung.Style = Infragistics.Win.UltraMessageBox.MessageBoxStyle.Vista
+                    meldung.FooterAppearance.Image = My.Resources.Resources.ComAddInsDialog
+                    meldung.FooterFormatted = "<span>Sie können das Feld aber umbenennen!</span>"
+                    UltraMessageBoxManager1.ShowMessageBox(meldung)
                 End If
             ' Locks the cells again, then stores all three layouts.
             Case "OK"
@@ -245,15 +242,10 @@ Public Class TabellenFelder
             ' through Feldangelegt.
             Case "speichern"
                 Dim neuerName As String = Me.FeldGrid.ActiveRow.Cells("Feldname").Value
-                Dim typ2 As String
-                typ2 = Me.FeldGrid.ActiveRow.Cells("Feldtyp").Value
-                ' The String from SetTyp is converted back to the enum here.
-                Dim typ As ADODB.DataTypeEnum = SetTyp(typ2)
+                Dim typ As ADODB.DataTypeEnum = SetTyp(Me.FeldGrid.ActiveRow.Cells("Feldtyp").Value)
                 Dim adocn As ADODB.Connection
-                Dim adocat As ADOX.Catalog
                 adocn = New ADODB.Connection
                 adocn.Open(Provider & aktuelleDatenbank)
-                adocat = New ADOX.Catalog
                 'objekte
                 Try
                     If ADO_FieldExists(adocn, "Objekte", neuerName) = False Then
@@ -314,46 +306,44 @@ Public Class TabellenFelder
     ''' missing keys are inserted.
     ''' </summary>
     Private Sub SpeichernLayout()
-        Dim strom1 As New MemoryStream
-        Me.TabelleTermin.DisplayLayout.Save(strom1, Infragistics.Win.UltraWinGrid.PropertyCategories.All)
-        Dim m1() As Byte = strom1.ToArray()
+        Dim stromTermin As New MemoryStream
+        Me.TabelleTermin.DisplayLayout.Save(stromTermin, Infragistics.Win.UltraWinGrid.PropertyCategories.All)
+        Dim layoutTermin() As Byte = stromTermin.ToArray()
 
-        Dim strom3 As New MemoryStream
-        Me.TabelleObjekte.DisplayLayout.Save(strom3, Infragistics.Win.UltraWinGrid.PropertyCategories.All)
-        Dim m3() As Byte = strom3.ToArray()
+        Dim stromObjekte As New MemoryStream
+        Me.TabelleObjekte.DisplayLayout.Save(stromObjekte, Infragistics.Win.UltraWinGrid.PropertyCategories.All)
+        Dim layoutObjekte() As Byte = stromObjekte.ToArray()
 
         ' Resetting this before saving means the stored ObjTabelle1 layout carries the default
         ' click action, not the designer value.
         Me.UltraGridObj1.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.Default
-        Dim strom4 As New MemoryStream
-        Me.UltraGridObj1.DisplayLayout.Save(strom4, Infragistics.Win.UltraWinGrid.PropertyCategories.All)
-        Dim m4() As Byte = strom4.ToArray()
+        Dim stromObjekte1 As New MemoryStream
+        Me.UltraGridObj1.DisplayLayout.Save(stromObjekte1, Infragistics.Win.UltraWinGrid.PropertyCategories.All)
+        Dim layoutObjekte1() As Byte = stromObjekte1.ToArray()
 
-        ' The flag names do not match their keys. wartvorhanden tracks ObjTabelle, vorhanden
-        ' tracks ObjTabelle1, and einstellungneu tracks WartTabelle.
-        Dim wartvorhanden As Boolean = False
-        Dim vorhanden As Boolean = False
-        Dim einstellungneu As Boolean = False
+        Dim objTabelleVorhanden As Boolean = False
+        Dim objTabelle1Vorhanden As Boolean = False
+        Dim wartTabelleVorhanden As Boolean = False
         For Each row As TerminplanerDataSet.EinstellungenRow In Me.TerminplanerDataSet.Einstellungen.Rows
             If row.start = "ObjTabelle" Then
-                row.alledaten = m3
-                wartvorhanden = True
+                row.alledaten = layoutObjekte
+                objTabelleVorhanden = True
             End If
             If row.start = "ObjTabelle1" Then
-                row.alledaten = m4
-                vorhanden = True
+                row.alledaten = layoutObjekte1
+                objTabelle1Vorhanden = True
             End If
             If row.start = "WartTabelle" Then
-                row.alledaten = m1
-                einstellungneu = True
+                row.alledaten = layoutTermin
+                wartTabelleVorhanden = True
             End If
         Next
         ' Insert writes straight to the database. Update then stores the changed rows, and Fill
         ' reloads so the next call finds the inserted rows and updates them instead of inserting
         ' again.
-        If wartvorhanden = False Then Me.EinstellungenTableAdapter.Insert("", "ObjTabelle", "", "", m3)
-        If vorhanden = False Then Me.EinstellungenTableAdapter.Insert("", "ObjTabelle1", "", "", m4)
-        If einstellungneu = False Then Me.EinstellungenTableAdapter.Insert("", "WartTabelle", "", "", m1)
+        If objTabelleVorhanden = False Then Me.EinstellungenTableAdapter.Insert("", "ObjTabelle", "", "", layoutObjekte)
+        If objTabelle1Vorhanden = False Then Me.EinstellungenTableAdapter.Insert("", "ObjTabelle1", "", "", layoutObjekte1)
+        If wartTabelleVorhanden = False Then Me.EinstellungenTableAdapter.Insert("", "WartTabelle", "", "", layoutTermin)
 
         Me.EinstellungenTableAdapter.Update(Me.TerminplanerDataSet.Einstellungen)
         Me.EinstellungenTableAdapter.Fill(Me.TerminplanerDataSet.Einstellungen)
@@ -419,7 +409,7 @@ Public Class TabellenFelder
         Me.FeldGrid.DisplayLayout.Bands(0).Columns("anzeigen1").CellActivation = Infragistics.Win.UltraWinGrid.Activation.Disabled
         Me.FeldGrid.DisplayLayout.Bands(0).Columns("Textausrichtung").CellActivation = Infragistics.Win.UltraWinGrid.Activation.Disabled
     End Sub
-    Private Sub UltraGrid1_BeforeRowActivate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.RowEventArgs) Handles FeldGrid.BeforeRowActivate
+    Private Sub FeldGrid_BeforeRowActivate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.RowEventArgs) Handles FeldGrid.BeforeRowActivate
         ' Skipped while a new row is being typed, so its cells stay editable.
         If Me.neueROW = False Then Cellensperren()
     End Sub
