@@ -23,7 +23,6 @@ Public Class GoogleSynchon
     Public Shared Event TimerAnAus(AnAus As Boolean)
 
     Public service As CalendarService
-    Private _extendedAppointmentInfo As ExtendedAppointmentInfo = Nothing
     Public GoogleItems As New ArrayList
     Public GoogleBenutzer As String
     Public kommtvonEinstellungen As Boolean = False
@@ -84,18 +83,15 @@ Public Class GoogleSynchon
             acal.Summary = _Name
             acal.Location = "Teilnehmer"
             acal.TimeZone = "Europe/Berlin"
-            Dim Freddy = service.Calendars.Insert(acal).Execute()
+            service.Calendars.Insert(acal).Execute()
         End If
         NeuMeldung.Close()
     End Sub
     Public Sub Termin_Google(_Termin As Appointment)
-        Dim nEvent As New Google.Apis.Calendar.v3.Data.Event()
-        Dim ziel_calend_ID As String = String.Empty
-
         Try
-            ziel_calend_ID = GibCalendarID(_Termin.Owner.Name)
-            nEvent = gibTermin(_Termin)
-            Dim recurringEvent As [Event] = service.Events.Insert(nEvent, ziel_calend_ID).Execute()
+            Dim ziel_calend_ID As String = GibCalendarID(_Termin.Owner.Name)
+            Dim nEvent As [Event] = gibTermin(_Termin)
+            service.Events.Insert(nEvent, ziel_calend_ID).Execute()
 
         Catch ex As Exception
             MessageBox.Show("Beim anlegen des Termines bei GooGle ist ein Fehler aufgetreten.", "Fehler bei Google")
@@ -110,24 +106,20 @@ Public Class GoogleSynchon
         Dim allcalendars = service.CalendarList.List().Execute.Items
         For Each calendar In allcalendars
             If calendar.Summary = _OwnerName Then
-                GibCalendarID = calendar.ID
-                Return GibCalendarID
+                Return calendar.Id
             End If
         Next
         Return "Fehler"
     End Function
     Public Sub Google_Termin_update(_Termin As Appointment)
         Try
-            Dim ziel_calend_ID = String.Empty
-            Dim updateEvent As New Google.Apis.Calendar.v3.Data.Event()
-
-            ziel_calend_ID = GibCalendarID(_Termin.Owner.Name)
+            Dim ziel_calend_ID As String = GibCalendarID(_Termin.Owner.Name)
 
             ' If finding or updating the event fails, the Catch sends the appointment again as a
             ' new event.
             Dim Event_ID As String = Getevent_id(_Termin, ziel_calend_ID)
-            updateEvent = gibTermin(_Termin)
-            Dim recurringEvent As [Event] = service.Events.Update(updateEvent, ziel_calend_ID, Event_ID).Execute()
+            Dim updateEvent As [Event] = gibTermin(_Termin)
+            service.Events.Update(updateEvent, ziel_calend_ID, Event_ID).Execute()
         Catch ex As Exception
             Termin_Google(_Termin)
         End Try
@@ -137,10 +129,10 @@ Public Class GoogleSynchon
 
 
         Dim Vergleich As String = _Termin.Tag.ID
-        For Each Dingsi In AlleEreignisse(request)
+        For Each Ereignis In AlleEreignisse(request)
 
-            If Dingsi.ICalUID = Vergleich Then
-                Return Dingsi.Id
+            If Ereignis.ICalUID = Vergleich Then
+                Return Ereignis.Id
             End If
         Next
         ' When no event has a matching ICalUID, "0" is returned as the ID.
@@ -230,9 +222,7 @@ Public Class GoogleSynchon
             ' replaces the list, so only the last one is sent.
             If Line.Length > 5 Then
                 If Line.Substring(0, 6) = "RRULE:" Then
-                    Dim rul As String = Line
-                    Dim myStringList As IList(Of String) = New List(Of String)() From {rul}
-                    _Event.Recurrence = myStringList
+                    _Event.Recurrence = New List(Of String)() From {Line}
                 End If
             End If
         Next
@@ -246,12 +236,9 @@ Public Class GoogleSynchon
             ' Only owners whose Tag is True are synchronised, and only their calendars are read.
             If Owner.Tag = True Then
                 Try
-                    Dim ziel_calend_ID = String.Empty
-                    Dim Arbeits_Event As New [Event]
-
-                    ziel_calend_ID = GibCalendarID(Owner.Name)
+                    Dim ziel_calend_ID As String = GibCalendarID(Owner.Name)
                     Dim request As EventsResource.ListRequest = service.Events.List(ziel_calend_ID)
-                    For Each Arbeits_Event In AlleEreignisse(request)
+                    For Each Arbeits_Event As [Event] In AlleEreignisse(request)
                         GoogleItems.Add(Arbeits_Event.ICalUID)
 
                     Next
@@ -268,7 +255,6 @@ Public Class GoogleSynchon
         Try
 
             Dim ziel_calend_ID As String = String.Empty
-            Dim DeleteEvent As New Google.Apis.Calendar.v3.Data.Event()
             Dim allcalendars As IList(Of CalendarListEntry) = service.CalendarList.List().Execute().Items
 
             For Each calendar In allcalendars
@@ -289,17 +275,13 @@ Public Class GoogleSynchon
     ''' event without a local counterpart is imported.
     ''' </summary>
     Public Sub GoogleEinlesen()
-        Dim Gefunden As Boolean = False
-        Dim Event_ID As String = String.Empty
-        Dim Arbeits_Event As New [Event]
         GoogleItems.Clear()
         Google_Termine_einlesen(_UltraCalendar)
         AppoinItems = New ArrayList()
         FehltItems = New ArrayList
         For Each appt In _UltraCalendar.Appointments
             ' Appointments without a Tag are skipped, so they never count as present.
-            If appt.Tag Is Nothing = True Then
-            Else
+            If appt.Tag IsNot Nothing Then
                 If appt.Tag.ID = Nothing Then
                     ' An appointment without an ID gets a new GUID here. It becomes the event's
                     ' ICalUID when the appointment is sent.
@@ -311,10 +293,10 @@ Public Class GoogleSynchon
 
         Next
 
-        For Each Sated As String In GoogleItems
-            If AppoinItems.Contains(Sated.ToString.TrimEnd) = False Then
+        For Each googleID As String In GoogleItems
+            If AppoinItems.Contains(googleID.TrimEnd) = False Then
 
-                FehltItems.Add(Sated.ToString.TrimEnd)
+                FehltItems.Add(googleID.TrimEnd)
 
             End If
 
@@ -323,17 +305,17 @@ Public Class GoogleSynchon
 
         If FehltItems.Count > 0 Then
             Dim allcalendars As IList(Of CalendarListEntry)
-            For Each SatedFehlt As String In FehltItems
+            For Each fehlendeID As String In FehltItems
                 ' For each missing ID every calendar and every event are listed again. An event
                 ' found in several calendars is imported once, from the first.
                 allcalendars = service.CalendarList.List().Execute().Items
                 For Each calendar In allcalendars
                     Dim request As EventsResource.ListRequest = service.Events.List(calendar.Id)
-                    For Each Arbeits_Event In AlleEreignisse(request)
+                    For Each Arbeits_Event As [Event] In AlleEreignisse(request)
 
-                        If Arbeits_Event.ICalUID.ToString = SatedFehlt.ToString And AppoinItems.Contains(SatedFehlt) = False Then
+                        If Arbeits_Event.ICalUID.ToString = fehlendeID And AppoinItems.Contains(fehlendeID) = False Then
                             GoogleTerminEintragen(Arbeits_Event, calendar.Id)
-                            AppoinItems.Add(SatedFehlt)
+                            AppoinItems.Add(fehlendeID)
                         End If
                     Next
                 Next
@@ -347,10 +329,8 @@ Public Class GoogleSynchon
     Private Sub GoogleTerminEintragen(CalendarEvent As [Event], _CalendarID As String)
         Dim Eigentümer As Owner = Nothing
         Dim _extendedAppointmentInfo As ExtendedAppointmentInfo
-        Dim EventDateTimeStart As New EventDateTime()
-        Dim EventDateTimeEnd As New EventDateTime()
-        EventDateTimeStart = CalendarEvent.Start
-        EventDateTimeEnd = CalendarEvent.End
+        Dim EventDateTimeStart As EventDateTime = CalendarEvent.Start
+        Dim EventDateTimeEnd As EventDateTime = CalendarEvent.End
         Dim neuerTermin As Appointment
         ' DateTime is a Nullable(Of DateTime). An empty value gives "" from ToString, and ""
         ' equals Nothing in a VB string comparison, so this marks an all-day event that only has
@@ -363,12 +343,12 @@ Public Class GoogleSynchon
             neuerTermin = New Appointment(EventDateTimeStart.DateTime, EventDateTimeEnd.DateTime)
 
         End If
-        For Each Owr As Owner In _UltraCalendar.Owners
+        For Each besitzer As Owner In _UltraCalendar.Owners
 
             ' The owner is found by the organizer's display name. An event whose organizer is no
             ' owner, such as one from another user, is not taken over.
-            If Owr.Name = CalendarEvent.Organizer.DisplayName Then
-                Eigentümer = Owr
+            If besitzer.Name = CalendarEvent.Organizer.DisplayName Then
+                Eigentümer = besitzer
                 Exit For
             End If
 
@@ -413,61 +393,61 @@ Public Class GoogleSynchon
         _UltraCalendar.Appointments.Add(neuerTermin)
     End Sub
 
-    Public Function RRule_entschluesseln(ByRef _RRuele As String) As AppointmentRecurrence
-        Dim _ErsteRRule As String = _RRuele.Substring(6)
+    Public Function RRule_entschluesseln(ByRef _RRule As String) As AppointmentRecurrence
+        Dim _ErsteRRule As String = _RRule.Substring(6)
         Dim _RRulenListe As String() = _ErsteRRule.Split(";")
         ' The first 6 characters are the "RRULE:" prefix, so the input must start with it. For
         ' example "RRULE:FREQ=WEEKLY;INTERVAL=2;COUNT=5" leaves "FREQ=WEEKLY;INTERVAL=2;COUNT=5".
-        Dim ppp(_RRulenListe.Count - 1, 1) As String
-        Dim su As Integer = 0
-        For Each Reg As String In _RRulenListe
-            Dim part As String() = Reg.Split("=")
-            ppp(su, 0) = part(0)
-            ppp(su, 1) = part(1)
-            su += 1
+        Dim regelTeile(_RRulenListe.Count - 1, 1) As String
+        Dim zeile As Integer = 0
+        For Each Teil As String In _RRulenListe
+            Dim part As String() = Teil.Split("=")
+            regelTeile(zeile, 0) = part(0)
+            regelTeile(zeile, 1) = part(1)
+            zeile += 1
 
         Next
         Dim _AppointmentrecurrenceNew As New AppointmentRecurrence
 
         ' Length counts every cell of the two-column array, so Length / 2 - 1 is the last row
         ' index. Three parts give Length 6 and rows 0 To 2.
-        For ro As Integer = 0 To ppp.Length / 2 - 1
-            Select Case ppp(ro, 0)
+        For i As Integer = 0 To regelTeile.Length / 2 - 1
+            Select Case regelTeile(i, 0)
                 Case "FREQ"
-                    If ppp(ro, 1) = "MONTHLY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Monthly
-                    If ppp(ro, 1) = "DAILY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Daily
-                    If ppp(ro, 1) = "WEEKLY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Weekly
-                    If ppp(ro, 1) = "YEARLY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Yearly
+                    If regelTeile(i, 1) = "MONTHLY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Monthly
+                    If regelTeile(i, 1) = "DAILY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Daily
+                    If regelTeile(i, 1) = "WEEKLY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Weekly
+                    If regelTeile(i, 1) = "YEARLY" Then _AppointmentrecurrenceNew.PatternFrequency = RecurrencePatternFrequency.Yearly
                 Case "INTERVAL"
-                    _AppointmentrecurrenceNew.PatternInterval = ppp(ro, 1)
+                    _AppointmentrecurrenceNew.PatternInterval = regelTeile(i, 1)
                 Case "BYDAY"
                     ' A list of days ("MO,WE"), each maybe with its place in the month ("2TU", "-1FR").
-                    Dim DaysOfWee As RecurrencePatternDaysOfWeek = 0
-                    If ppp(ro, 1).Contains("SU") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Sunday)
-                    If ppp(ro, 1).Contains("MO") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Monday)
-                    If ppp(ro, 1).Contains("TU") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Tuesday)
-                    If ppp(ro, 1).Contains("WE") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Wednesday)
-                    If ppp(ro, 1).Contains("TH") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Thursday)
-                    If ppp(ro, 1).Contains("FR") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Friday)
-                    If ppp(ro, 1).Contains("SA") Then DaysOfWee = (DaysOfWee Or RecurrencePatternDaysOfWeek.Saturday)
-                    _AppointmentrecurrenceNew.PatternDaysOfWeek = DaysOfWee
+                    Dim Wochentage As RecurrencePatternDaysOfWeek = 0
+                    If regelTeile(i, 1).Contains("SU") Then Wochentage = (Wochentage Or RecurrencePatternDaysOfWeek.Sunday)
+                    If regelTeile(i, 1).Contains("MO") Then Wochentage = (Wochentage Or RecurrencePatternDaysOfWeek.Monday)
+                    If regelTeile(i, 1).Contains("TU") Then Wochentage = (Wochentage Or RecurrencePatternDaysOfWeek.Tuesday)
+                    If regelTeile(i, 1).Contains("WE") Then Wochentage = (Wochentage Or RecurrencePatternDaysOfWeek.Wednesday)
+                    If regelTeile(i, 1).Contains("TH") Then Wochentage = (Wochentage Or RecurrencePatternDaysOfWeek.Thursday)
+                    If regelTeile(i, 1).Contains("FR") Then Wochentage = (Wochentage Or RecurrencePatternDaysOfWeek.Friday)
+                    If regelTeile(i, 1).Contains("SA") Then Wochentage = (Wochentage Or RecurrencePatternDaysOfWeek.Saturday)
+                    _AppointmentrecurrenceNew.PatternDaysOfWeek = Wochentage
                     ' The place is read as BYSETPOS reads it.
-                    If Val(ppp(ro, 1)) <> 0 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RRule_entschluesseln("RRULE:BYSETPOS=" & Val(ppp(ro, 1))).PatternOccurrenceOfDayInMonth
+                    If Val(regelTeile(i, 1)) <> 0 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RRule_entschluesseln("RRULE:BYSETPOS=" & Val(regelTeile(i, 1))).PatternOccurrenceOfDayInMonth
                 Case "BYMONTHDAY"
-                    _AppointmentrecurrenceNew.PatternDayOfMonth = ppp(ro, 1)
+                    _AppointmentrecurrenceNew.PatternDayOfMonth = regelTeile(i, 1)
                 Case "BYMONTH"
-                    _AppointmentrecurrenceNew.PatternMonthOfYear = ppp(ro, 1)
+                    _AppointmentrecurrenceNew.PatternMonthOfYear = regelTeile(i, 1)
                 Case "BYSETPOS"
                     ' The string value is compared numerically. 1 to 4 map to First to Fourth, -1
                     ' maps to Last and 5 to FifthOrLast; other values leave the default.
-                    If ppp(ro, 1) = 1 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.First
-                    If ppp(ro, 1) = 2 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Second
-                    If ppp(ro, 1) = 3 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Third
-                    If ppp(ro, 1) = 4 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Fourth
-                    If ppp(ro, 1) = -1 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Last
-                    If ppp(ro, 1) = 5 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.FifthOrLast
+                    If regelTeile(i, 1) = 1 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.First
+                    If regelTeile(i, 1) = 2 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Second
+                    If regelTeile(i, 1) = 3 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Third
+                    If regelTeile(i, 1) = 4 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Fourth
+                    If regelTeile(i, 1) = -1 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.Last
+                    If regelTeile(i, 1) = 5 Then _AppointmentrecurrenceNew.PatternOccurrenceOfDayInMonth = RecurrencePatternOccurrenceOfDayInMonth.FifthOrLast
                 Case "COUNT"
-                    _AppointmentrecurrenceNew.RangeMaxOccurrences = ppp(ro, 1)
+                    _AppointmentrecurrenceNew.RangeMaxOccurrences = regelTeile(i, 1)
             End Select
         Next
         Return _AppointmentrecurrenceNew
