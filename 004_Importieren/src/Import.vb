@@ -16,10 +16,7 @@ Public Class Import
     Public Provider As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source="
     Public TDataset As DataSet
     Dim curAppointment As Appointment = Nothing
-    Dim appointmentNeu As Appointment = Nothing
-    Dim oldAppointment As Appointment = Nothing
     Dim calendarInfo As UltraCalendarInfo = Nothing
-    Dim isExistingAppointment As Boolean = False
     ''' <summary>
     ''' A field initializer, so the Outlook application object is created when the form is
     ''' constructed, before Load runs.
@@ -78,7 +75,6 @@ Public Class Import
         Dim vlitem As Infragistics.Win.ValueListItem = Nothing
         Dim apptLabel As AppointmentLabel = Nothing
         Dim bordercolor As System.Drawing.Color
-        Dim backgroundcolor As System.Drawing.Color
 
         For Each besitzer As Owner In calendarInfo.Owners
 
@@ -121,7 +117,6 @@ Public Class Import
         olCalendarItems = oCalendar.Items
 
         For Each oTermin In olCalendarItems
-            curAppointment = Nothing
             curAppointment = New Appointment(oTermin.Start, oTermin.End)
 
             curAppointment.StartDateTime = oTermin.Start
@@ -184,8 +179,7 @@ Public Class Import
 
 
                 ' Outlook reports the duration in minutes; 90 becomes a TimeSpan of 1:30.
-                Dim wei As New TimeSpan(0, recu.Duration, 0)
-                curRecurrence.OccurrenceDuration = wei
+                curRecurrence.OccurrenceDuration = New TimeSpan(0, recu.Duration, 0)
 
                 curAppointment.Recurrence = curRecurrence
 
@@ -210,13 +204,7 @@ Public Class Import
     Private Sub UltraButtonICS_Click(sender As Object, e As EventArgs) Handles UltraButtonICS.Click
 
         GroupBoxICS.Location = New Size(12, 12)
-        Dim vlcollection As Infragistics.Win.ValueListItemsCollection = UltraComboWer1.Items
-        vlcollection.Clear()
-
-        Dim vlitem As Infragistics.Win.ValueListItem = Nothing
-        Dim apptLabel As AppointmentLabel = Nothing
-        Dim bordercolor As System.Drawing.Color
-        Dim backgroundcolor As System.Drawing.Color
+        UltraComboWer1.Items.Clear()
     End Sub
 
     Private Sub UltraButtonAuswahlICS_Click(sender As Object, e As EventArgs) Handles UltraButtonAuswahlICS.Click
@@ -228,7 +216,7 @@ Public Class Import
         in_Outlook_importieren()
     End Sub
 
-    Private Sub UltraButton4_Click(sender As Object, e As EventArgs) Handles UltraButtonRiR.Click
+    Private Sub UltraButtonRiR_Click(sender As Object, e As EventArgs) Handles UltraButtonRiR.Click
 
         Dim messageBoxInfo As New Infragistics.Win.UltraMessageBox.UltraMessageBoxInfo
         messageBoxInfo.Caption = "aus alter Datenbank importieren"
@@ -366,14 +354,11 @@ Public Class Import
     End Sub
 
     Private Sub altRiR_Import()
-        Dim bytes As Byte()
-        Dim Arraydatabases As Byte()
-
         Labelwo.Text = "Lade Ihren Export...."
         Application.DoEvents()
-        Dim neuer As String = "C:\Temp\exTermine.xml"
-        Dim aufzeichnen As New System.IO.FileStream(neuer, FileMode.Open)
-        TerminplanerDataSet.ReadXml(aufzeichnen)
+        Dim exportDatei As String = "C:\Temp\exTermine.xml"
+        Dim exportStrom As New System.IO.FileStream(exportDatei, FileMode.Open)
+        TerminplanerDataSet.ReadXml(exportStrom)
 
         Anzahl = TerminplanerDataSet.Tables(0).Rows.Count
         Labelwo.Text = "importiere " & Anzahl & " Termine...."
@@ -432,11 +417,9 @@ Public Class Import
                         .PatternDaysOfWeek = CType(_row.Item("PatternDaysOfWeek"), RecurrencePatternDaysOfWeek)
                         .OccurrenceStartTime = _row.Item("OccurrenceStartTime")
 
-                        Dim Dauer As New TimeSpan
                         ' The stored duration is in minutes, as in the Outlook import; 45 gives
                         ' 0:45.
-                        Dauer = TimeSpan.FromMinutes(_row.Item("OccurrenceDuration"))
-                        .OccurrenceDuration = Dauer
+                        .OccurrenceDuration = TimeSpan.FromMinutes(_row.Item("OccurrenceDuration"))
                         .PatternInterval = CInt(_row.Item("PatternInterval"))
                         .PatternType = CType(_row.Item("PatternType"), RecurrencePatternType)
 
@@ -469,11 +452,11 @@ Public Class Import
 
         ' The stream opened at the start of this method has to be closed here, before the delete,
         ' or the delete fails on the open file.
-        aufzeichnen.Close()
+        exportStrom.Close()
         ' Deleting the export makes the migration one-shot; a second start is refused by the
         ' existence check at the top of UltraButtonRiRstart_Click, and the dialog disables that
         ' path on its next load.
-        IO.File.Delete(neuer)
+        IO.File.Delete(exportDatei)
         RaiseEvent neuLaden("Speichern")
 
         Labelwo.Text = "Fertig!!!!!"
@@ -516,8 +499,6 @@ Public Class Import
         DBConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + TargetDBName + ";"
 
         Try
-            Dim sql As String
-
             DBConnection.Open()
 
             Dim dbc As New System.Data.OleDb.OleDbCommand
