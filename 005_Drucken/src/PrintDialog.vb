@@ -117,11 +117,11 @@ Public Class PrintDialog
         dtpEndDate.SelectedText = UltraSchedulePrintDocument1.EndDate
         ' Druckab must run first because these parse the text of the selected hour entries. Only
         ' the hour is kept; minutes are dropped.
-        Dim Ganz1 As Date = CDate(abUhr.Text)
-        Dim Ganz2 As Date = CDate(bisUhr.Text)
+        Dim abZeit As Date = CDate(abUhr.Text)
+        Dim bisZeit As Date = CDate(bisUhr.Text)
 
-        UltraSchedulePrintDocument1.StartTime = New TimeSpan(Ganz1.Hour, 0, 0)
-        UltraSchedulePrintDocument1.EndTime = New TimeSpan(Ganz2.Hour, 0, 0)
+        UltraSchedulePrintDocument1.StartTime = New TimeSpan(abZeit.Hour, 0, 0)
+        UltraSchedulePrintDocument1.EndTime = New TimeSpan(bisZeit.Hour, 0, 0)
 
         '' and finally assign the TemplateDayView AFTER the start/end time
         UltraSchedulePrintDocument1.TemplateDayView = MyDayView
@@ -315,10 +315,10 @@ Public Class PrintDialog
                 End If
 
                 '' add an AppointmentLabel to the Editor's Items collection for each owner
-                Dim Col As Color = calOwner.WorkingHourTimeSlotAppearance.BackColor
+                Dim farbe As Color = calOwner.WorkingHourTimeSlotAppearance.BackColor
                 ' The label color is the owner's working-hour slot color, so combo entries match
                 ' the calendar.
-                vli = oeCol.Add(New AppointmentLabel(calOwner.Name, Col))
+                vli = oeCol.Add(New AppointmentLabel(calOwner.Name, farbe))
 
                 ownerLabel = vli.DataValue
                 '' set the ValueListItem's Image property to the AppointmentLabel's image
@@ -718,13 +718,10 @@ Public Class PrintDialog
     ''' Returns oldRec with Y set to the first argument and Height set to the second. X and Width
     ''' are kept.
     ''' </summary>
-    Function MyRec(ByVal weite As Integer, ByVal höhe As Integer, ByVal oldRec As Rectangle) As Rectangle
-        Dim _rect As New Rectangle
-        _rect = oldRec
-        _rect.Width = _rect.Width
+    Function MyRec(ByVal y As Integer, ByVal höhe As Integer, ByVal oldRec As Rectangle) As Rectangle
+        Dim _rect As Rectangle = oldRec
         _rect.Height = höhe
-        _rect.X = _rect.X
-        _rect.Y = weite
+        _rect.Y = y
         Return _rect
     End Function
     ''' <summary>
@@ -764,19 +761,16 @@ Public Class PrintDialog
             End If
 
             If TypeOf parent Is Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentTimeUIElement Then
-                Dim printCalendarDetailsAppointmentTimeUIElement As Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentTimeUIElement = DirectCast(parent, Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentTimeUIElement)
-                printCalendarDetailsAppointmentTimeUIElement.Rect = MyRecM(0, 0, 0, 0)
+                parent.Rect = MyRecM(0, 0, 0, 0)
 
             End If
 
             If TypeOf parent Is Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentInfoUIElement Then
-                Dim printCalendarDetailsAppointmentInfoUIElement As Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentInfoUIElement = DirectCast(parent, Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentInfoUIElement)
-                printCalendarDetailsAppointmentInfoUIElement.Rect = MyRecM(0, 0, 0, 0)
+                parent.Rect = MyRecM(0, 0, 0, 0)
             End If
 
             If TypeOf parent Is Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentDetailsUIElement Then
-                Dim printCalendarDetailsAppointmentDetailsUIElement As Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentDetailsUIElement = DirectCast(parent, Infragistics.Win.UltraWinSchedule.Printing.CalendarDetailsAppointmentDetailsUIElement)
-                printCalendarDetailsAppointmentDetailsUIElement.Rect = MyRecM(0, 0, 0, 0)
+                parent.Rect = MyRecM(0, 0, 0, 0)
             End If
 
             ' Running Y position for appointment rows. It is local, so it restarts at 80 for every
@@ -815,47 +809,43 @@ Public Class PrintDialog
                         End If
 
                         ''create a new TextUIElement and pass it the appointmentUIElement as its parent
-                        Dim aTextUIElement As New Infragistics.Win.TextUIElement(appointmentUIElement, termin.Subject)
+                        Dim betreffText As New Infragistics.Win.TextUIElement(appointmentUIElement, termin.Subject)
 
-                        aTextUIElement.Rect = MyRecM(positionsfaktor, 20, 200, 550)
+                        betreffText.Rect = MyRecM(positionsfaktor, 20, 200, 550)
 
                         ''add the TextUIElement as a child of the parent UIElement
-                        parent.ChildElements.Add(aTextUIElement)
+                        parent.ChildElements.Add(betreffText)
 
                         ''create a new TextUIElement and pass it the appointmentUIElement as its parent
-                        Dim tesText1 As New Infragistics.Win.TextUIElement(appointmentUIElement, gibAdresse(termin).ToString)
-                        Dim str() As String = Nothing
-                        Dim gtext As String = gibAdresse(termin).ToString
-                        str = gtext.Split(vbLf)
+                        Dim adressText As New Infragistics.Win.TextUIElement(appointmentUIElement, gibAdresse(termin).ToString)
+                        Dim adressZeilen() As String = gibAdresse(termin).ToString.Split(vbLf)
 
                         ' Split on the line feed, so CRLF and LF line ends (Environment.NewLine
                         ' under Mono) count alike. Each line gets 18 units of height.
-                        Dim ZeilenHöhe1 As Integer = str.Count * 18
-                        tesText1.MultiLine = True
+                        Dim adressHöhe As Integer = adressZeilen.Count * 18
+                        adressText.MultiLine = True
                         positionsfaktor = positionsfaktor + 20
-                        tesText1.Rect = MyRecM(positionsfaktor, ZeilenHöhe1, 200, 550)
+                        adressText.Rect = MyRecM(positionsfaktor, adressHöhe, 200, 550)
 
                         ''add the TextUIElement as a child of the parent UIElement
-                        parent.ChildElements.Add(tesText1)
+                        parent.ChildElements.Add(adressText)
 
                         ''create a new TextUIElement and pass it the appointmentUIElement as its parent
-                        Dim tesText11 As New Infragistics.Win.TextUIElement(appointmentUIElement, termin.Description)
-                        tesText11.MultiLine = True
-                        Dim str1() As String = Nothing
-                        Dim gtext1 As String = termin.Description
-                        str1 = gtext1.Split(vbLf)
+                        Dim beschreibungText As New Infragistics.Win.TextUIElement(appointmentUIElement, termin.Description)
+                        beschreibungText.MultiLine = True
+                        Dim beschreibungZeilen() As String = termin.Description.Split(vbLf)
 
-                        Dim ZeilenHöhe As Integer = str1.Count * 17
+                        Dim beschreibungHöhe As Integer = beschreibungZeilen.Count * 17
                         ' Example: the address starts at 80 + 20 = 100; with 3 lines it is 54
                         ' high. The description then starts at 100 + 54 - 15 = 139. With 2
                         ' description lines (34 high), the next appointment starts at 173.
-                        positionsfaktor = positionsfaktor + ZeilenHöhe1 - 15
-                        tesText11.Rect = MyRecM(positionsfaktor, ZeilenHöhe, 200, 550)
+                        positionsfaktor = positionsfaktor + adressHöhe - 15
+                        beschreibungText.Rect = MyRecM(positionsfaktor, beschreibungHöhe, 200, 550)
 
                         ''add the TextUIElement as a child of the parent UIElement
-                        parent.ChildElements.Add(tesText11)
+                        parent.ChildElements.Add(beschreibungText)
 
-                        positionsfaktor = positionsfaktor + ZeilenHöhe
+                        positionsfaktor = positionsfaktor + beschreibungHöhe
                         ' Past 690, the print control is shortened by the overflow plus 38.
                         ' Example: a position of 720 gives 690 - (30 + 38) = 622.
                         If positionsfaktor > 690 Then
@@ -877,50 +867,46 @@ Public Class PrintDialog
 
                     If TypeOf parent.ChildElements(t) Is Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement Then
 
-                        Dim creatorLabelElement As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement = DirectCast(parent.ChildElements(t), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement)
+                        Dim feldLabel As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement = DirectCast(parent.ChildElements(t), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement)
 
                         ' Matching relies on the German field label texts. The value element is
                         ' assumed to sit directly after its label, at t + 1.
-                        If creatorLabelElement.Text = "Adresse:" Then
+                        If feldLabel.Text = "Adresse:" Then
                             Dim termin As Infragistics.Win.UltraWinSchedule.Appointment = TryCast(parent.GetContext(GetType(Infragistics.Win.UltraWinSchedule.Appointment)), Infragistics.Win.UltraWinSchedule.Appointment)
-                            Dim creatorValueElement As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
-                            creatorValueElement.MultiLine = True
-                            creatorValueElement.Text = gibAdresse(termin).ToString
+                            Dim feldWert As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
+                            feldWert.MultiLine = True
+                            feldWert.Text = gibAdresse(termin).ToString
 
-                            creatorValueElement.Rect = MyRec(creatorValueElement.Rect.Y, creatorValueElement.Rect.Height + 50, creatorValueElement.Rect)
+                            feldWert.Rect = MyRec(feldWert.Rect.Y, feldWert.Rect.Height + 50, feldWert.Rect)
 
                         End If
 
-                        If creatorLabelElement.Text = "Terminbeginn:" Then
-                            Dim creatorLabelElement2 As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement = DirectCast(parent.ChildElements(t), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement)
+                        If feldLabel.Text = "Terminbeginn:" Then
                             ' The start and end rows move 40 down to follow the address value,
                             ' which grows by 50 above them.
-                            creatorLabelElement2.Rect = MyRec(creatorLabelElement2.Rect.Y + 40, creatorLabelElement2.Rect.Height, creatorLabelElement2.Rect)
+                            feldLabel.Rect = MyRec(feldLabel.Rect.Y + 40, feldLabel.Rect.Height, feldLabel.Rect)
 
-                            Dim creatorValueElement As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
-                            creatorValueElement.Rect = MyRec(creatorValueElement.Rect.Y + 40, creatorValueElement.Rect.Height, creatorValueElement.Rect)
-                            creatorValueElement.Text = creatorValueElement.Text + " Uhr"
+                            Dim feldWert As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
+                            feldWert.Rect = MyRec(feldWert.Rect.Y + 40, feldWert.Rect.Height, feldWert.Rect)
+                            feldWert.Text = feldWert.Text + " Uhr"
                         End If
-                        If creatorLabelElement.Text = "Terminende:" Then
-                            Dim creatorLabelElement2 As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement = DirectCast(parent.ChildElements(t), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement)
-                            creatorLabelElement2.Rect = MyRec(creatorLabelElement2.Rect.Y + 40, creatorLabelElement2.Rect.Height, creatorLabelElement2.Rect)
+                        If feldLabel.Text = "Terminende:" Then
+                            feldLabel.Rect = MyRec(feldLabel.Rect.Y + 40, feldLabel.Rect.Height, feldLabel.Rect)
 
-                            Dim creatorValueElement As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
-                            creatorValueElement.Rect = MyRec(creatorValueElement.Rect.Y + 40, creatorValueElement.Rect.Height, creatorValueElement.Rect)
-                            creatorValueElement.Text = creatorValueElement.Text + " Uhr"
+                            Dim feldWert As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
+                            feldWert.Rect = MyRec(feldWert.Rect.Y + 40, feldWert.Rect.Height, feldWert.Rect)
+                            feldWert.Text = feldWert.Text + " Uhr"
                         End If
 
-                        If creatorLabelElement.Text = "Wiederholungsinformationen:" Then
-                            Dim WIELabel As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement = DirectCast(parent.ChildElements(t), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldLabelUIElement)
-
+                        If feldLabel.Text = "Wiederholungsinformationen:" Then
                             ' Hides the recurrence label and value. The "(none)" text is still
                             ' replaced.
-                            WIELabel.Rect = MyRec(0, 0, WIELabel.Rect)
+                            feldLabel.Rect = MyRec(0, 0, feldLabel.Rect)
 
-                            Dim WIEValue As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
-                            WIEValue.Rect = MyRec(0, 0, WIEValue.Rect)
-                            If WIEValue.Text = "(none)" Then
-                                WIEValue.Text = "keine"
+                            Dim feldWert As Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement = DirectCast(parent.ChildElements(t + 1), Infragistics.Win.UltraWinSchedule.Printing.MemoFieldValueUIElement)
+                            feldWert.Rect = MyRec(0, 0, feldWert.Rect)
+                            If feldWert.Text = "(none)" Then
+                                feldWert.Text = "keine"
                             End If
                         End If
                     End If
@@ -977,12 +963,10 @@ Public Class PrintDialog
                 If TypeOf parent.ChildElements(a) Is Infragistics.Win.UltraWinSchedule.AppointmentLocationTextUIElement Then
 
                     ''create a new AppointmentLocationTextUIElement
-                    Dim appointment1 As Infragistics.Win.UltraWinSchedule.Appointment = TryCast(parent.GetContext(GetType(Infragistics.Win.UltraWinSchedule.Appointment)), Infragistics.Win.UltraWinSchedule.Appointment)
-
                     ' Replaces the built-in location element with one showing gibAdresse. RemoveAt
                     ' followed by Add keeps the count unchanged, so the loop bound fixed at entry
                     ' stays valid.
-                    Dim reminderLocationElement As AppointmentLocationTextUIElement = New AppointmentLocationTextUIElement(DirectCast(parent, Infragistics.Win.UIElement), gibAdresse(appointment1).ToString)
+                    Dim reminderLocationElement As AppointmentLocationTextUIElement = New AppointmentLocationTextUIElement(DirectCast(parent, Infragistics.Win.UIElement), gibAdresse(termin).ToString)
 
                     ''set the size and location
                     Dim reminderLocationRect As Rectangle = reminderLocationElement.Rect
@@ -1030,10 +1014,10 @@ Public Class PrintDialog
     ''' </summary>
     Private Sub abUhr_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles abUhr.SelectionChanged, bisUhr.SelectionChanged
         If Not isInitializing Then
-            Dim Ganz1 As Date = CDate(abUhr.Text)
-            Dim Ganz2 As Date = CDate(bisUhr.Text)
-            UltraSchedulePrintDocument1.StartTime = New TimeSpan(Ganz1.Hour, 0, 0)
-            UltraSchedulePrintDocument1.EndTime = New TimeSpan(Ganz2.Hour, 0, 0)
+            Dim abZeit As Date = CDate(abUhr.Text)
+            Dim bisZeit As Date = CDate(bisUhr.Text)
+            UltraSchedulePrintDocument1.StartTime = New TimeSpan(abZeit.Hour, 0, 0)
+            UltraSchedulePrintDocument1.EndTime = New TimeSpan(bisZeit.Hour, 0, 0)
         End If
         picOrientation.Invalidate()
         PrintPreviewControl1.InvalidatePreview()
@@ -1166,7 +1150,6 @@ Public Class PrintDialog
                 Dim arialFontUnderline As New Font("arial", 14, FontStyle.Underline)
                 Dim arialFont As New Font("arial", 14, FontStyle.Regular)
                 Dim arialFontK As New Font("arial", 11, FontStyle.Regular)
-                Dim Überschrift As New Font("arial", 24, FontStyle.Bold)
                 Dim arialTextFont As New Font("arial", 9, FontStyle.Regular)
 
 
@@ -1178,20 +1161,16 @@ Public Class PrintDialog
                 Dim x As Integer = width / 2 - objSize.Width / 2
                 e.Graphics.DrawString(UltraComboEditorMitarbeiter.Text, arialFontUnderline, Brushes.Black, x, 30)
 
-                Dim St2 As String
-                St2 = "Dienstreiseauftrag / Arbeitszeiterfassung"
-
-                Dim width2 As Integer = e.PageSettings.PrintableArea.Width
-                Dim objSize2 As SizeF = e.Graphics.MeasureString(St2, arialFont)
-                Dim x2 As Integer = width2 / 2 - objSize2.Width / 2
-                e.Graphics.DrawString(St2, arialFont, Brushes.Black, x2, objSize.Height + 30)
+                Dim untertitel As String = "Dienstreiseauftrag / Arbeitszeiterfassung"
+                Dim objSize2 As SizeF = e.Graphics.MeasureString(untertitel, arialFont)
+                Dim x2 As Integer = width / 2 - objSize2.Width / 2
+                e.Graphics.DrawString(untertitel, arialFont, Brushes.Black, x2, objSize.Height + 30)
 
                 ' The form is drawn at absolute positions: a 3-row grid from Y 85 to 175 with
                 ' column lines at 130, 284, 438, 592 and 770. Below it is a left box from x 50 to
                 ' 125, running from Y 250 to 950.
                 Dim p As New Pen(Color.Black)
                 Dim rechts As Integer = 770
-                Dim versatz As Integer = 186 + 6
 
                 e.Graphics.DrawLine(p, 130, 85, rechts, 85)
                 e.Graphics.DrawLine(p, 130, 115, rechts, 115)
@@ -1236,7 +1215,6 @@ Public Class PrintDialog
                 arialFontUnderline.Dispose()
                 arialFont.Dispose()
                 arialFontK.Dispose()
-                Überschrift.Dispose()
                 arialTextFont.Dispose()
                 p.Dispose()
             End If
@@ -1244,14 +1222,12 @@ Public Class PrintDialog
     End Sub
 
     ''' <summary>
-    ''' Returns a w x h bitmap filled with Cola and framed; the caller owns it. The frame uses width
-    ''' - 1 and height - 1 because DrawRectangle covers one extra pixel.
+    ''' Returns a breite x höhe bitmap filled with farbe and framed; the caller owns it. The frame uses
+    ''' width - 1 and height - 1 because DrawRectangle covers one extra pixel.
     ''' </summary>
-    Public Function Bild(ByVal Cola As Color, ByVal w As Integer, ByVal h As Integer) As Image
+    Public Function Bild(ByVal farbe As Color, ByVal breite As Integer, ByVal höhe As Integer) As Image
 
-        Dim breite As Integer = w
-        Dim höhe As Integer = h
-        Dim fillBrush As New SolidBrush(Cola)
+        Dim fillBrush As New SolidBrush(farbe)
         Dim framePen As New Pen(SystemColors.WindowText)
 
         Dim bm As New Bitmap(breite, höhe)
