@@ -93,7 +93,7 @@ Public Class PrintDialogTests
     End Function
 
     <Fact>
-    Public Sub D1_Oeffnen_FuelltAllesUndZeigtVorschau()
+    Public Sub Oeffnen_FuelltAllesUndZeigtVorschau()
         Dim f = Öffnen()
         Assert.Equal({"08:00", "18:00", "16:00"}, {f.abUhr.Items(0).ToString(), f.abUhr.Items(10).ToString(), f.bisUhr.Text})
         Assert.Equal(New TimeSpan(16, 0, 0), f.UltraSchedulePrintDocument1.EndTime)
@@ -109,7 +109,7 @@ Public Class PrintDialogTests
     End Sub
 
     <Fact>
-    Public Sub D2_Einstellungen_AendernDokument()
+    Public Sub Einstellungen_AendernDokument()
         Dim f = Öffnen()
         Dim doc = f.UltraSchedulePrintDocument1
         f.cboPrintStyle.SelectedText = "Wöchentlich"
@@ -134,7 +134,7 @@ Public Class PrintDialogTests
     End Sub
 
     <Fact>
-    Public Sub D3_Vorschau_ZeigtTermineAufSeiten()
+    Public Sub Vorschau_ZeigtTermineAufSeiten()
         Dim f = Öffnen()
         Application.DoEvents()
         Dim a As New Aufzeichner(f)
@@ -162,7 +162,7 @@ Public Class PrintDialogTests
     End Sub
 
     <Fact>
-    Public Sub D4_Drucken_DrucktAufDemGewaehltenDrucker()
+    Public Sub Drucken_DrucktAufDemGewaehltenDrucker()
         Dim f = Öffnen()
         Dim a = Aufzeichnen()
         f.Drucker1.SelectedIndex = f.Drucker1.Items.Count - 1
@@ -173,7 +173,7 @@ Public Class PrintDialogTests
 
     ' The second printer of pdf-drucker.sh, a label printer, has other paper sizes.
     <Fact>
-    Public Sub D4_Druckerwechsel_FuelltPapierformateNeu()
+    Public Sub Druckerwechsel_FuelltPapierformateNeu()
         Dim f = Öffnen()
         f.Drucker1.SelectedText = "Etiketten"
         Assert.Equal(f.printerSettings.PaperSizes.Cast(Of PaperSize).Select(Function(p) p.PaperName), f.trePaperType.Items.Cast(Of Object).Select(Function(i) i.ToString()))
@@ -182,7 +182,7 @@ Public Class PrintDialogTests
     End Sub
 
     <Fact>
-    Public Sub D5_Kundenstil_EinMitarbeiterMitZeilenDesFilters()
+    Public Sub Kundenstil_EinMitarbeiterMitZeilenDesFilters()
         Dim f = Öffnen(Kunde)
         Dim gezeichnet = 0
         AddHandler f.UltraSchedulePrintDocument1.PrintPage, Sub() gezeichnet += 1
@@ -205,7 +205,7 @@ Public Class PrintDialogTests
     End Sub
 
     <Fact>
-    Public Sub D6_Tagesansicht_AdresseUndInfo_Memo_Adresse()
+    Public Sub Tagesansicht_AdresseUndInfo_Memo_Adresse()
         Dim f = Öffnen()
         Dim termine = Vorschau().SelectMany(Function(s) Alle(s)).OfType(Of DayView.AppointmentUIElement)().ToList()
         Dim probe = termine.Single(Function(t) DirectCast(t.Context, Appointment).Subject = "Probenahme")
@@ -225,7 +225,7 @@ Public Class PrintDialogTests
     End Sub
 
     <Fact>
-    Public Sub D7_Schliessen_MachtPersonenWiederSichtbar()
+    Public Sub Schliessen_MachtPersonenWiederSichtbar()
         Dim f = Öffnen(Kunde)
         f.cboPrintStyle.SelectedIndex = 0
         f.UltraComboEditorMitarbeiter.SelectedIndex = 2

@@ -84,14 +84,14 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G1_Verbinden_MeldetUndLiefertDienst()
+    Public Sub Verbinden_MeldetUndLiefertDienst()
         sync.GoogleVerbindung()
         Assert.Equal({"Start False", "Start True", "Verbunden True"}, ereignisse)
         Assert.Empty(sync.service.CalendarList.List().Execute().Items)
     End Sub
 
     <Fact>
-    Public Sub G1_FehlgeschlageneVerbindung_MeldetNurNichtVerbunden()
+    Public Sub FehlgeschlageneVerbindung_MeldetNurNichtVerbunden()
         File.WriteAllText(Path.Combine(ordner, "Google.Apis.Auth", "Google.Apis.Auth.OAuth2.Responses.TokenResponse-user"), "{kaputt")
         Dim texte = Formhilfe.Meldungen(Sub() sync.GoogleVerbindung())
         Assert.Single(texte)
@@ -100,7 +100,7 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G2_KalenderAnlegen_NurWennKeinerDenNamenHat()
+    Public Sub KalenderAnlegen_NurWennKeinerDenNamenHat()
         Verbunden().Kalender_anlegen("Anna Berger")
         Dim kalenderListe = server.Ablage("calendars")
         Assert.Single(kalenderListe)
@@ -108,7 +108,7 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G3_TerminSenden_MitOrtBeschreibungErinnerungUndRegel()
+    Public Sub TerminSenden_MitOrtBeschreibungErinnerungUndRegel()
         Dim a = Termin("T-3", #12/21/2026 10:00#, #12/21/2026 11:00#)
         a.Location = "Stuttgart"
         a.Description = "Raum 3"
@@ -140,7 +140,7 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G4_Aendern_AendertDasGespeicherteEreignis()
+    Public Sub Aendern_AendertDasGespeicherteEreignis()
         Dim a = Termin("T-4", #12/21/2026 10:00#, #12/21/2026 11:00#)
         Verbunden().Termin_Google(a)
         Dim id = CStr(Gespeichert().Single()("id"))
@@ -152,13 +152,13 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G4_AendernOhneEreignis_SendetNeu()
+    Public Sub AendernOhneEreignis_SendetNeu()
         Verbunden().Google_Termin_update(Termin("T-5", #12/21/2026 10:00#, #12/21/2026 11:00#))
         Assert.Equal("T-5", CStr(Gespeichert().Single()("iCalUID")))
     End Sub
 
     <Fact>
-    Public Sub G5_Loeschen_EntferntDasEreignis()
+    Public Sub Loeschen_EntferntDasEreignis()
         Dim a = Termin("T-6", #12/21/2026 10:00#, #12/21/2026 11:00#)
         Dim b = Termin("T-7", #12/22/2026 10:00#, #12/22/2026 11:00#)
         Verbunden().Termin_Google(a)
@@ -168,7 +168,7 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G6_Einlesen_UebernimmtFehlendeEreignisse()
+    Public Sub Einlesen_UebernimmtFehlendeEreignisse()
         Dim vorhanden = Termin("T-8", #12/21/2026 10:00#, #12/21/2026 11:00#)
         Verbunden().Termin_Google(vorhanden)
         Einstellen("{""iCalUID"":""handy-1"",""summary"":""Zahnarzt"",""location"":""Esslingen"",""start"":{""dateTime"":""2026-12-28T08:30:00Z""},""end"":{""dateTime"":""2026-12-28T09:00:00Z""}," &
@@ -194,7 +194,7 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G6_Einlesen_FremderOrganisatorUndRegelNachAusnahme()
+    Public Sub Einlesen_FremderOrganisatorUndRegelNachAusnahme()
         Verbunden()
         ' An invitation from another user sits first in the calendar.
         Dim fremd = JObject.Parse("{""id"":""f1"",""iCalUID"":""fremd-1"",""summary"":""Einladung"",""start"":{""dateTime"":""2027-01-05T10:00:00Z""},""end"":{""dateTime"":""2027-01-05T11:00:00Z""}," &
@@ -212,7 +212,7 @@ Public Class GoogleSynchonTests
 
     ' Google hands out an events list a page at a time.
     <Fact>
-    Public Sub G4_G6_Ereignisse_auf_spaeteren_Seiten()
+    Public Sub Ereignisse_auf_spaeteren_Seiten()
         server.Seitengroesse = 1
         Dim a = Termin("T-10", #12/21/2026 10:00#, #12/21/2026 11:00#)
         Dim b = Termin("T-11", #12/22/2026 10:00#, #12/22/2026 11:00#)
@@ -229,7 +229,7 @@ Public Class GoogleSynchonTests
     End Sub
 
     <Fact>
-    Public Sub G7_Symbole_NachGoogleUndBeschreibung()
+    Public Sub Symbole_NachGoogleUndBeschreibung()
         Dim beides = Termin("A", #12/21/2026 10:00#, #12/21/2026 11:00#)
         beides.Description = "Notiz"
         Dim nurGoogle = Termin("B", #12/21/2026 12:00#, #12/21/2026 13:00#)

@@ -1,5 +1,5 @@
-' Tests of the Import dialog (004_Importieren), driven as the host and a user drive it: I1 from the Outlook
-' stand-in's folder file, I2 from an old database and the export C:\Temp\exTermine.xml in the working directory.
+' Tests of the Import dialog (004_Importieren), driven as the host and a user drive it: from the Outlook
+' stand-in's folder file, and from an old database and the export C:\Temp\exTermine.xml in the working directory.
 Imports System.IO
 Imports System.Reflection
 Imports Importieren
@@ -52,7 +52,7 @@ Public Class ImportTests
         Return f
     End Function
 
-    ' ---------- I1: from Outlook ----------
+    ' ---------- from Outlook ----------
 
     Private Const DreiTermine As String = "Name=Kalender
 [Termin]
@@ -93,7 +93,7 @@ ReminderMinutesBeforeStart=15"
     End Function
 
     <Fact>
-    Public Sub I1_AusOutlook()
+    Public Sub AusOutlook()
         Assert.Equal({"Alle Termine wurden importiert!"}, AusOutlook(DreiTermine, 1))
 
         Assert.Equal(3, kalender.Appointments.Count)
@@ -165,7 +165,7 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
     End Sub
 
     <Fact>
-    Public Sub I1_Start_ohne_Kalenderordner_tut_nichts()
+    Public Sub Start_ohne_Kalenderordner_tut_nichts()
         Using f = Oeffnen()
             f.UltraButtonOutlook.PerformClick()
             Assert.Empty(Meldungen(Sub() f.UltraButtonStart.PerformClick()))
@@ -174,7 +174,7 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
         Assert.Equal(0, kalender.Appointments.Count)
     End Sub
 
-    ' ---------- I2: from an older version ----------
+    ' ---------- from an older version ----------
 
     Private Const ExportXml As String = "<?xml version=""1.0"" standalone=""yes""?>
 <TerminplanerDataSet>
@@ -258,7 +258,7 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
     End Function
 
     <Fact>
-    Public Sub I2_AusAlterVersion()
+    Public Sub AusAlterVersion()
         Vorbereiten()
         Dim texte As List(Of String)
         Using f = Oeffnen()
@@ -306,7 +306,7 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
     End Sub
 
     <Fact>
-    Public Sub I2_ExportFehlt()
+    Public Sub ExportFehlt()
         Using f = Oeffnen()
             Assert.False(f.UltraButtonRiR.Enabled)
         End Using
@@ -324,7 +324,7 @@ Occurrences=" & vorkommen & vbLf & ende, 0)
     End Sub
 
     <Fact>
-    Public Sub I2_Dateiauswahl_abgebrochen_gibt_Start_nicht_frei()
+    Public Sub Dateiauswahl_abgebrochen_gibt_Start_nicht_frei()
         Vorbereiten()
         Using f = Oeffnen()
             Meldungen(Sub() f.UltraButtonRiR.PerformClick(), DialogResult.Yes)

@@ -1,4 +1,4 @@
-' Tests of the dialog TabellenFelder (jobs O1-O4) on a database made from schema/Terminplaner.sql.
+' Tests of the dialog TabellenFelder on a database made from schema/Terminplaner.sql.
 Imports Infragistics.Win
 Imports Objekttabelle
 
@@ -7,7 +7,7 @@ Public Class TabellenFelderTests
     Private Shared ReadOnly Pflicht As String() = {"Objekt", "Mieter", "Etage", "Kontakt", "Gerätetyp", "Monteur", "letzteWartung", "nächsteWartung", "Bemerkung"}
 
     <Fact>
-    Public Sub O1_Felder_mit_Typ_Pflichtfelder_rot()
+    Public Sub Felder_mit_Typ_Pflichtfelder_rot()
         Dim f = Oeffnen(NeueDatenbank())
         Try
             Assert.Equal(Pflicht.Concat({"Baujahr"}), Felder(f))
@@ -26,7 +26,7 @@ Public Class TabellenFelderTests
     End Sub
 
     <Fact>
-    Public Sub O2_Beschriftung_Sichtbarkeit_Ausrichtung_gespeichert_und_wieder_geladen()
+    Public Sub Beschriftung_Sichtbarkeit_Ausrichtung_gespeichert_und_wieder_geladen()
         Dim db = NeueDatenbank()
         Dim f = Oeffnen(db)
         Try
@@ -58,7 +58,7 @@ Public Class TabellenFelderTests
     End Sub
 
     <Fact>
-    Public Sub O3_Feld_anlegen_und_doppelter_Name()
+    Public Sub Feld_anlegen_und_doppelter_Name()
         Dim db = NeueDatenbank()
         Dim f = Oeffnen(db)
         Try
@@ -85,7 +85,7 @@ Public Class TabellenFelderTests
     End Sub
 
     <Fact>
-    Public Sub O4_Feld_loeschen_und_Pflichtfeld_nicht_loeschbar()
+    Public Sub Feld_loeschen_und_Pflichtfeld_nicht_loeschbar()
         Dim db = NeueDatenbank()
         Dim f = Oeffnen(db)
         Try
