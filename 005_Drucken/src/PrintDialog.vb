@@ -939,7 +939,7 @@ Public Class PrintDialog
             ' An info icon goes in the top-right corner only when the appointment has a
             ' description.
             If termin.Description.Length > 0 Then
-                Dim image_element As Infragistics.Win.ImageUIElement = New Infragistics.Win.ImageUIElement(DirectCast(parent, Infragistics.Win.UIElement), My.Resources.eventlogInfo)
+                Dim image_element As Infragistics.Win.ImageUIElement = New Infragistics.Win.ImageUIElement(parent, My.Resources.eventlogInfo)
                 Dim image_rect As Rectangle = image_element.Rect
                 image_rect.Width = 16
                 image_rect.Height = 16
@@ -966,7 +966,7 @@ Public Class PrintDialog
                     ' Replaces the built-in location element with one showing gibAdresse. RemoveAt
                     ' followed by Add keeps the count unchanged, so the loop bound fixed at entry
                     ' stays valid.
-                    Dim reminderLocationElement As AppointmentLocationTextUIElement = New AppointmentLocationTextUIElement(DirectCast(parent, Infragistics.Win.UIElement), gibAdresse(termin).ToString)
+                    Dim reminderLocationElement As AppointmentLocationTextUIElement = New AppointmentLocationTextUIElement(parent, gibAdresse(termin).ToString)
 
                     ''set the size and location
                     Dim reminderLocationRect As Rectangle = reminderLocationElement.Rect
