@@ -110,7 +110,7 @@ CREATE TABLE Termine (
     ETag TEXT(255)
 );
 
--- The object table, as in the old database; the import of an older version (004_Importieren) replaces it by the old one.
+-- The object table, as in the old database; the import of an older version (Importieren) replaces it by the old one.
 CREATE TABLE Objekte (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
     KDID INT,

@@ -1,4 +1,4 @@
-' Example doing the host's part for the PrintDialog (005_Drucken): a calendar read from a file (argument 1), a look and a
+' Example doing the host's part for the PrintDialog (Drucken): a calendar read from a file (argument 1), a look and a
 ' day view, and the dialog's arguments Nummer, ModulZaehler, SelectIndex, EStart, EStunden (arguments 2 to 6; "-" for
 ' no Nummer). It shows the dialog and, once it is closed, lists which owners are visible.
 ' Lines of the calendar file (fields separated by ";", "\n" in a text is a line break):

@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Gives this machine the printer 005_Drucken prints on (Debian, as root): CUPS with the cups-pdf printer "PDF", whose
+# Gives this machine the printer Drucken prints on (Debian, as root): CUPS with the cups-pdf printer "PDF", whose
 # output lands in ~/PDF. Mono reads a printer's paper trays from its PPD; cups-pdf's PPD has none and the dialog needs
 # one, so the tray "Automatisch" is added. A second printer, "Etiketten" (CUPS's sample label printer driver, its
 # output also going to cups-pdf), has other paper sizes and trays, for a change of printer in the dialog.

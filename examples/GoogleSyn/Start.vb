@@ -1,4 +1,4 @@
-' Does the host's part for 003_GoogleSyn: reads the calendar (owners, appointments) from a file, creates
+' Does the host's part for GoogleSyn: reads the calendar (owners, appointments) from a file, creates
 ' GoogleSynchon with it, sets GoogleBenutzer, wires the shared events and runs one job, printing what came back.
 ' GoogleSynBeispiel.exe <datei> verbinden | kalender [Name] | senden <ID> | aendern <ID> <Betreff> | loeschen <ID> | einlesen | symbole
 Imports System.IO

@@ -1,4 +1,4 @@
-' Example doing the host's part for the Import dialog (004_Importieren): a calendar with the owners from a file
+' Example doing the host's part for the Import dialog (Importieren): a calendar with the owners from a file
 ' (argument 1: one owner a line, "Key;Name;Colour"), the new database's path (argument 2), handlers for the shared
 ' events that report what they get (_terminSave stores the appointment in the calendar, as the host does); then it
 ' shows Import and lists the calendar's appointments when the dialog is closed.

@@ -1,4 +1,4 @@
-' The host's part for 002_Objekttabelle: the database file (made from schema/Terminplaner.sql) comes from the
+' The host's part for Objekttabelle: the database file (made from schema/Terminplaner.sql) comes from the
 ' command line; the dialog TabellenFelder is shown on it.
 Module Start
     Sub Main(args As String())

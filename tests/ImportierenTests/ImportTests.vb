@@ -1,4 +1,4 @@
-' Tests of the Import dialog (004_Importieren), driven as the host and a user drive it: from the Outlook
+' Tests of the Import dialog (Importieren), driven as the host and a user drive it: from the Outlook
 ' stand-in's folder file, and from an old database and the export C:\Temp\exTermine.xml in the working directory.
 Imports System.IO
 Imports System.Reflection
